@@ -26,6 +26,8 @@ Partial Public Class Form1
     Friend WithEvents lnkZENVARO As System.Windows.Forms.LinkLabel
     Friend WithEvents lnkXTREMA As System.Windows.Forms.LinkLabel
     Friend WithEvents pbxWelcomeXtrema As System.Windows.Forms.PictureBox
+    Friend WithEvents pbxWelcomeXtremaText As System.Windows.Forms.PictureBox
+    Friend WithEvents btnXtremaCaptureFile As System.Windows.Forms.Button
     Friend WithEvents btnXtremaLoadFile As System.Windows.Forms.Button
     Friend WithEvents btnLoadXtrema As System.Windows.Forms.Button
 

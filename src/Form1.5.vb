@@ -8,11 +8,11 @@ Partial Public Class Form1
 
 #End Region
 
-    Private Sub lnkTME_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkTME.LinkClicked
+    Private Sub lnkTME_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkZENVARO.LinkClicked
         System.Diagnostics.Process.Start("www.maker-site.example")
     End Sub
 
-    Private Sub lnkMELVAVIK_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkMELVAVIK.LinkClicked
+    Private Sub lnkMELVAVIK_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkXTREMA.LinkClicked
         System.Diagnostics.Process.Start("www.product-site.example")
     End Sub
 
@@ -55,7 +55,7 @@ Partial Public Class Form1
         If tmpPoint.X < 200 Then
             tmpPoint.X = 200
         End If
-        pbxWelcomeMelvavik.Location = tmpPoint
+        pbxWelcomeXtrema.Location = tmpPoint
 
         ' Marks the graph as erased so the next lines start from the beginning set of points.
         RefreshPoints = True

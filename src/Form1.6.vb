@@ -565,25 +565,25 @@ Partial Public Class Form1
 
                 ' The Contains check keeps the move from running when the control is already on
                 ' the target tab.
-                If (tabUpdate.Controls.Contains(pbxWelcomeMelvavik) = True) Then
-                    tabUpdate.Controls.Remove(pbxWelcomeMelvavik)
-                    tabWelcome.Controls.Add(pbxWelcomeMelvavik)
+                If (tabUpdate.Controls.Contains(pbxWelcomeXtrema) = True) Then
+                    tabUpdate.Controls.Remove(pbxWelcomeXtrema)
+                    tabWelcome.Controls.Add(pbxWelcomeXtrema)
                 End If
-                If (tabUpdate.Controls.Contains(pbxWelcomeMelvavikText) = True) Then
-                    tabUpdate.Controls.Remove(pbxWelcomeMelvavikText)
-                    tabWelcome.Controls.Add(pbxWelcomeMelvavikText)
+                If (tabUpdate.Controls.Contains(pbxWelcomeXtremaText) = True) Then
+                    tabUpdate.Controls.Remove(pbxWelcomeXtremaText)
+                    tabWelcome.Controls.Add(pbxWelcomeXtremaText)
                 End If
 
             Case 1 'User Clicked on the Configure Communication Tab
 
-                If (tabWelcome.Controls.Contains(pbxWelcomeMelvavik) = True) Then
-                    tabWelcome.Controls.Remove(pbxWelcomeMelvavik)
-                    tabUpdate.Controls.Add(pbxWelcomeMelvavik)
+                If (tabWelcome.Controls.Contains(pbxWelcomeXtrema) = True) Then
+                    tabWelcome.Controls.Remove(pbxWelcomeXtrema)
+                    tabUpdate.Controls.Add(pbxWelcomeXtrema)
                 End If
-                If (tabWelcome.Controls.Contains(pbxWelcomeMelvavikText) = True) Then
-                    tabWelcome.Controls.Remove(pbxWelcomeMelvavikText)
-                    tabUpdate.Controls.Add(pbxWelcomeMelvavikText)
-                    pbxWelcomeMelvavikText.BringToFront()
+                If (tabWelcome.Controls.Contains(pbxWelcomeXtremaText) = True) Then
+                    tabWelcome.Controls.Remove(pbxWelcomeXtremaText)
+                    tabUpdate.Controls.Add(pbxWelcomeXtremaText)
+                    pbxWelcomeXtremaText.BringToFront()
                 End If
 
                 ' The port panel belongs to the Capture tab and is borrowed here, always shown at

@@ -1,0 +1,53 @@
+Imports System.Threading
+Imports Norteza
+
+' Runs each test on its own STA thread against a Form1 created and shown as Sub Main does,
+' and answers the modal dialogs the program opens.
+Friend Module FormRunner
+
+    Friend Sub RunForm(ByVal body As Action(Of Form1))
+        Dim failure As Exception = Nothing
+        Dim worker As New Thread(
+            Sub()
+                Dim handler As ThreadExceptionEventHandler = Sub(s, e) failure = If(failure, e.Exception)
+                AddHandler Application.ThreadException, handler
+                Dim form As Form1 = Nothing
+                Try
+                    form = New Form1()
+                    form.Show()
+                    Pump(1500)
+                    If failure Is Nothing Then body(form)
+                Catch ex As Exception
+                    failure = If(failure, ex)
+                Finally
+                    If form IsNot Nothing Then form.Dispose()
+                    RemoveHandler Application.ThreadException, handler
+                End Try
+            End Sub)
+        worker.SetApartmentState(ApartmentState.STA)
+        worker.Start()
+        If Not worker.Join(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("the form did not finish")
+        If failure IsNot Nothing Then Throw New Exception("the program failed: " & failure.ToString(), failure)
+    End Sub
+
+    ' Pumps the message queue for the given time.
+    Friend Sub Pump(ByVal milliseconds As Integer)
+        Dim until As DateTime = DateTime.Now.AddMilliseconds(milliseconds)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop While DateTime.Now < until
+    End Sub
+
+    ' Pumps until the condition holds; False if it never did.
+    Friend Function PumpUntil(ByVal condition As Func(Of Boolean), Optional ByVal milliseconds As Integer = 20000) As Boolean
+        Dim until As DateTime = DateTime.Now.AddMilliseconds(milliseconds)
+        Do Until condition()
+            If DateTime.Now > until Then Return False
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+        Return True
+    End Function
+
+End Module
