@@ -1,0 +1,2 @@
+' One form at a time: the tests share the screen and the ports.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
