@@ -24,6 +24,7 @@ Friend Module FormRunner
                     RemoveHandler Application.ThreadException, handler
                 End Try
             End Sub)
+        worker.IsBackground = True
         worker.SetApartmentState(ApartmentState.STA)
         worker.Start()
         If Not worker.Join(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("the form did not finish")
@@ -49,5 +50,22 @@ Friend Module FormRunner
         Loop
         Return True
     End Function
+
+    ' Raises a control's Click as a mouse click on it does.
+    Friend Sub Click(ByVal target As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {EventArgs.Empty})
+    End Sub
+
+    ' Runs the action once from the message loop as soon as the condition holds, so it can act
+    ' while the program waits in a loop of its own.
+    Friend Sub WhenTrue(ByVal condition As Func(Of Boolean), ByVal action As Action)
+        Dim poll As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler poll.Tick, Sub()
+                                  If Not condition() Then Return
+                                  poll.Dispose()
+                                  action()
+                              End Sub
+        poll.Start()
+    End Sub
 
 End Module
