@@ -302,6 +302,32 @@ Partial Public Class Form1
 
     End Sub
 
+    ''' <summary>
+    ''' The readout box and everything on it: a left press on its blue border drags the box until the
+    ''' button is let go, and a right press anywhere on it closes it.
+    ''' </summary>
+    Private Sub pnlAnalyzeBoxOuter_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlAnalyzeBoxOuter.MouseDown, pnlAnalyzeBoxInner.MouseDown, lblAnalyzePanelMoveable.MouseDown, lblMouseTitle.MouseDown, lblMouseBaseTitle.MouseDown, lblMouseCompareTitle.MouseDown, lblMouseBaseVolts.MouseDown, lblMouseBaseAmps.MouseDown, lblMouseBaseTemp.MouseDown, lblMouseBaseInput_Watts.MouseDown, lblMouseBasemAh_HP.MouseDown, lblMouseBasemAhr.MouseDown, lblMouseCompareVolts.MouseDown, lblMouseCompareAmps.MouseDown, lblMouseCompareTemp.MouseDown, lblMouseCompareInput_Watts.MouseDown, lblMouseComparemAh_HP.MouseDown, lblMouseComparemAhr.MouseDown
+
+        Select Case e.Button
+            Case MouseButtons.Left
+                If sender Is pnlAnalyzeBoxOuter Then
+                    ' The box keeps its offset from the pointer while the button is held.
+                    PendingMouseMovePoint = Control.MousePosition
+                    PendingMouseMovePoint1 = pnlAnalyzeBoxOuter.Location
+                    While (Control.MouseButtons And MouseButtons.Left) = MouseButtons.Left
+                        PendingMouseMovePoint2 = Control.MousePosition
+                        pnlAnalyzeBoxOuter.Location = New Point(PendingMouseMovePoint1.X + PendingMouseMovePoint2.X - PendingMouseMovePoint.X, PendingMouseMovePoint1.Y + PendingMouseMovePoint2.Y - PendingMouseMovePoint.Y)
+
+                        Application.DoEvents()
+
+                    End While
+                End If
+            Case MouseButtons.Right
+                pnlAnalyzeBoxOuter.Visible = False
+        End Select
+
+    End Sub
+
     Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
 
         Me.Close()

@@ -136,11 +136,7 @@ Public Class CaptureTests
                 Dim labels() As String = CType(Dialogs.Field(form, "YAxesCaptureLabelACTUAL"), String())
                 Assert.Equal({"Volts", "Amps", "Input/Watts", "mAh/HP"}, labels.Skip(1).Take(4))
                 Using dialogs As New Dialogs()
-                    dialogs.Answer(Sub(dialog)
-                                       Dim picker As CommonDialog = Dialogs.Owner(dialog)
-                                       CType(Dialogs.Field(picker, "selectedColorPanel"), Panel).BackColor = Color.Orange
-                                       CType(Dialogs.Field(picker, "okButton"), Button).PerformClick()
-                                   End Sub)
+                    dialogs.Colour(Color.Orange)
                     FormRunner.Click(form.tbxCaptureVolts)
                 End Using
                 Assert.Equal(Color.Orange.ToArgb(), form.tbxCaptureVolts.BackColor.ToArgb())

@@ -24,7 +24,17 @@ Friend Class Dialogs
             End Sub)
     End Sub
 
-    ' Any other dialog (colour, print, preview) is handed to the test.
+    ' A colour dialog gets the colour picked and OK pressed.
+    Friend Sub Colour(ByVal picked As Color)
+        answers.Enqueue(
+            Sub(dialog)
+                Dim picker As CommonDialog = Owner(dialog)
+                CType(Field(picker, "selectedColorPanel"), Panel).BackColor = picked
+                CType(Field(picker, "okButton"), Button).PerformClick()
+            End Sub)
+    End Sub
+
+    ' Any other dialog (print, preview) is handed to the test.
     Friend Sub Answer(ByVal action As Action(Of Form))
         answers.Enqueue(action)
     End Sub
