@@ -40,10 +40,10 @@ Friend Class Dialogs
     End Sub
 
     Private Sub ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles ticker.Tick
-        ' A dialog kept by the program is shown again as the same form.
-        handled.RemoveWhere(Function(f) Not f.Visible)
         For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If TypeOf open Is Norteza.Form1 OrElse Not open.Visible OrElse Not handled.Add(open) Then Continue For
+            ' A dialog kept by the program is shown again as the same form.
+            AddHandler open.VisibleChanged, Sub(s, a) If Not open.Visible Then handled.Remove(open)
             If open.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(CStr(Field(open, "msgbox_text")))
                 open.Close()
