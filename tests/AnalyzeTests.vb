@@ -122,6 +122,11 @@ Public Class AnalyzeTests
                 Assert.Equal({"Volts: 12.10", "Amps: 5", "Temp: 30", "Watts: 60.5", "HP: 0.08", "Amp HR: 0.083"},
                              {form.lblMouseCompareVolts.Text, form.lblMouseCompareAmps.Text, form.lblMouseCompareTemp.Text, form.lblMouseCompareInput_Watts.Text, form.lblMouseComparemAh_HP.Text, form.lblMouseComparemAhr.Text})
 
+                ' A time with no reading leaves the readout blank.
+                ClickGraph(form, MouseButtons.Left, 150)
+                Assert.Equal("Time: 00:02:30" & vbNewLine, form.lblMouseTitle.Text)
+                Assert.Equal({" ", " "}, {form.lblMouseBaseVolts.Text, form.lblMouseCompareVolts.Text})
+
                 ClickGraph(form, MouseButtons.Right, 60)
                 Assert.False(form.pnlAnalyzeBoxOuter.Visible)
             End Sub)

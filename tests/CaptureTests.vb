@@ -86,13 +86,15 @@ Public Class CaptureTests
         Dim mixed() As String = {
             "W,25,C,Pwr ,1.5,Const  ,12.1,18.2,0.02,0,0,1,0",
             "W,25,C,Pwr ,1.6,Const  ,12.2,19.5,0.03,0,0,2,0",
+            "W,25,C,Pwr ,1.x,Const  ,12.2,19.5,0.03,0,0,3,0",
             "C,12.6,Charging,13.8,25,C,1200,100,0,0,3"}
         Dim longCharge As String = Readings(Enumerable.Range(1, 50).Select(Function(s) "C,12.6,Charging,13.8,25,C,1200,100,0," & (s \ 60) & "," & (s Mod 60)).ToArray())
         Using mixedDevice As New Device(63, "capture", Readings(mixed), "300"), chargeDevice As New Device(64, "capture", longCharge, "200")
             FormRunner.RunForm(
                 Sub(form)
                     Using dialogs As New Dialogs()
-                        ' A charge line after wattmeter lines ends the capture unwritten.
+                        ' A line that does not parse is dropped; a charge line after wattmeter lines
+                        ' ends the capture unwritten.
                         Dim xdc As String = StartCapture(form, dialogs, True)
                         Assert.True(FormRunner.PumpUntil(Function() form.btnXtremaCaptureFile.Text = Start))
                         Assert.Equal(mixed.Take(2).Select(Function(l) l.Split(","c)(4)), File.ReadAllLines(xdc).Select(Function(l) l.Split(","c)(4)))

@@ -15,7 +15,9 @@ Friend Module FormRunner
                 Try
                     form = New Form1()
                     form.Show()
-                    Pump(1500)
+                    ' The port scan at load is over once its timer has stopped itself.
+                    PumpUntil(Function() Not form.tmrCheckPortsOnLoad.Enabled)
+                    Pump(300)
                     If failure Is Nothing Then body(form)
                 Catch ex As Exception
                     failure = If(failure, ex)
