@@ -253,8 +253,8 @@ Partial Public Class Form1
 
             ' Each pair of hex characters becomes one byte: "3F" becomes "&H3F", which the
             ' late-bound conversion under Option Strict Off reads as 63. A pair that is not hex,
-            ' line breaks included, throws and ends decoding in the Catch below. Bytes are stored
-            ' from index 1; index 0 is not used.
+            ' line breaks included, throws and ends decoding in the Catch below, and nothing is
+            ' sent. Bytes are stored from index 1; index 0 is not used.
             For TotalBytesRead = 1 To TotalLength Step 2
 
                 MyTempString = Mid(FileReadBuffer, TotalBytesRead, 2)
@@ -273,6 +273,7 @@ Partial Public Class Form1
 
             lblCompletionStatus.Text = ""
             ProgressBar1.Visible = False
+            Blocks = 0
 
             MessageBox.Show("  The File is not Formatted Correctly for the Device    ")
 
@@ -292,11 +293,11 @@ Partial Public Class Form1
 
             For TotalBytesRead = 1 To Blocks
 
-                ' Block length comes from the byte at the current position Or the byte after it,
-                ' plus 2 so those two header bytes go out with the block. Example: bytes 00 and 40
-                ' give 64, so 66 bytes are sent. The result is at most 257, which fits the
-                ' 4001-byte buffer below.
-                ReturnedValue = (CType(FileReadByte(TotalBytesRead) << 0, Byte) Or FileReadByte(TotalBytesRead + 1)) + 2
+                ' Block length comes from the byte at the current position, the high byte, and the
+                ' byte after it, the low byte, plus 2 so those two header bytes go out with the
+                ' block. Example: bytes 01 and 40 give 320, so 322 bytes are sent. The block must
+                ' fit the 4001-byte buffer below.
+                ReturnedValue = ((CInt(FileReadByte(TotalBytesRead)) << 8) Or FileReadByte(TotalBytesRead + 1)) + 2
 
                 'REset
                 ReDim TransmitBlock(4000)
@@ -389,16 +390,15 @@ Partial Public Class Form1
                 End Select
             Next
 
-            m_CommPort.Close()
-
         Catch Except As Exception
 
             MessageBox.Show("Unable to communicate with Device")
             lblCompletionStatus.Text = " Device  Update Failed "
 
         Finally
-            ' In Finally so the read timer stops whether the transfer ended normally, aborted or
-            ' threw.
+            ' In Finally so the port closes and the read timer stops whether the transfer ended
+            ' normally, aborted or threw.
+            m_CommPort.Close()
             tmrReadCommPort.Enabled = False
 
         End Try
@@ -912,6 +912,8 @@ Partial Public Class Form1
 
 
             MessageBox.Show("Unable to communicate with Device")
+            Stop_Capture()
+            Exit Sub
 
         Finally
         End Try

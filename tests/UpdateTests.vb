@@ -59,7 +59,8 @@ Public Class UpdateTests
     Public Sub UpdateSendsTheDecodedBlocksToTheDevice()
         Dim received As String = Path.GetTempFileName()
         Dim xac As String = Path.GetTempFileName()
-        File.WriteAllText(xac, "0004A1B2C3D4" & "00030A0B0C")
+        ' The second block is 256 bytes long: its header's first byte is the high byte.
+        File.WriteAllText(xac, "0004A1B2C3D4" & "0100" & String.Concat(Enumerable.Repeat("5A", 256)) & "00030A0B0C")
         Using device As New Device(41, "update", received)
             FormRunner.RunForm(
                 Sub(form)
@@ -77,7 +78,7 @@ Public Class UpdateTests
                     Assert.Equal(100, form.ProgressBar1.Value)
                 End Sub)
         End Using
-        Assert.Equal(New Byte() {&H0, &H4, &HA1, &HB2, &HC3, &HD4, &H0, &H3, &HA, &HB, &HC}, File.ReadAllBytes(received))
+        Assert.Equal(New Byte() {&H0, &H4, &HA1, &HB2, &HC3, &HD4, &H1, &H0}.Concat(Enumerable.Repeat(CByte(&H5A), 256)).Concat(New Byte() {&H0, &H3, &HA, &HB, &HC}).ToArray(), File.ReadAllBytes(received))
     End Sub
 
     <Fact>
@@ -85,10 +86,11 @@ Public Class UpdateTests
         Dim good As String = Path.GetTempFileName()
         File.WriteAllText(good, "0002ABCD")
         Dim notHex As String = Path.GetTempFileName()
-        File.WriteAllText(notHex, "ZZ")
+        File.WriteAllText(notHex, "0002ABCD" & "ZZ")
+        Dim received As String = Path.GetTempFileName()
         Dim silent As New TcpListener(IPAddress.Loopback, 50053)
         silent.Start()
-        Using device As New Device(51, "update", Path.GetTempFileName()), gone As New Device(52, "update", Path.GetTempFileName())
+        Using device As New Device(51, "update", received), gone As New Device(52, "update", Path.GetTempFileName())
             FormRunner.RunForm(
                 Sub(form)
                     form.TabControlMain.SelectedIndex = 1
@@ -107,6 +109,8 @@ Public Class UpdateTests
                         form.tbxFileName.Text = notHex
                         form.btnLoadXtrema.PerformClick()
                         Assert.Equal("  The File is not Formatted Correctly for the Device    ", dialogs.Messages.Last())
+                        ' Nothing of a file that does not decode reaches the device.
+                        Assert.Empty(File.ReadAllBytes(received))
 
                         form.cbxCOMM1.Checked = False
                         form.cbxCOMM2.Checked = True

@@ -37,13 +37,13 @@ Module Program
         Loop
     End Function
 
-    ' Each block is two header bytes, whose Or gives the length, then that many bytes. The whole
-    ' block is appended to the file and answered with XON (17).
+    ' Each block is two header bytes, the length's high then low byte, then that many bytes. The
+    ' whole block is appended to the file and answered with XON (17).
     Sub ServeUpdate(ByVal stream As NetworkStream, ByVal file As String)
         Do
             Dim header() As Byte = ReadExactly(stream, 2)
             If header Is Nothing Then Return
-            Dim body() As Byte = ReadExactly(stream, header(0) Or header(1))
+            Dim body() As Byte = ReadExactly(stream, (CInt(header(0)) << 8) Or header(1))
             If body Is Nothing Then Return
             Using output As New FileStream(file, FileMode.Append)
                 output.Write(header, 0, 2)
