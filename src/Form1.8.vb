@@ -282,11 +282,10 @@ Partial Public Class Form1
 
                         'PARSE mWattHours
                         ReDim Preserve Watt_Hours(PointIndexToArray + 2)
-                        ' Each W point adds AccumulatedCurrent / 3600 to the previous slot's
-                        ' running sum; 7.2 adds 0.002. C lines never write Watt_Hours, so after a
-                        ' C point the sum starts from that slot's value, which is 0 if it was
-                        ' never set.
-                        Watt_Hours(PointIndexToArray) = Watt_Hours(PointIndexToArray - 1) + AccumulatedCurrent(PointIndexToArray) / 3600
+                        ' Each W point adds Watts / 3600 to the previous slot's running sum;
+                        ' 7.2 adds 0.002. C lines never write Watt_Hours, so after a C point the
+                        ' sum starts from that slot's value, which is 0 if it was never set.
+                        Watt_Hours(PointIndexToArray) = Watt_Hours(PointIndexToArray - 1) + Watts(PointIndexToArray) / 3600
 
                         'PARSE HP  (mAh)
                         ReDim Preserve HP(PointIndexToArray + 2)

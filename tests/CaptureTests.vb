@@ -67,13 +67,13 @@ Public Class CaptureTests
                         Assert.True(FormRunner.PumpUntil(Function() form.btnXtremaCaptureFile.Text = Start))
                         Dim written() As String = File.ReadAllLines(xdc)
                         Assert.Equal(4, written.Length)
-                        Dim ampHours As Double = 0
+                        Dim wattHours As Double = 0
                         For i As Integer = 0 To 3
                             Dim expected() As String = watts(i).Split(","c)
                             Dim actual() As String = written(i).Split(","c)
                             Assert.Equal(expected.Take(12), actual.Take(12))
-                            ampHours += CDbl(expected(4)) / 3600
-                            Assert.Equal(ampHours, CDbl(actual(12)), 12)
+                            wattHours += CDbl(expected(7)) / 3600
+                            Assert.Equal(wattHours, CDbl(actual(12)), 12)
                         Next
                     End Using
                     Assert.Equal({"Volts", "Amps", "Temp", "Watts", "HP"}, {form.cbxCaptureVolts.Text, form.cbxCaptureAmps.Text, form.cbxCaptureTemp.Text, form.cbxCaptureInputV_Watts.Text, form.cbxCapturemAh_HP.Text})
