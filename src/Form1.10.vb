@@ -234,9 +234,9 @@ Partial Public Class Form1
 
                         Passed_Graphics_Object.DrawLine(penAnalyze, tmpPointBase.X, tmpPointBase.Y, tmpPointBase.X + 1, tmpPointBase.Y)
 
-                        If Index > 1 And Label3Base(Index - 1) <> "[STORED]" Then
-                            ' WattsPoint is only set by "W" records, so the segment starts at the
-                            ' last drawn watts point, skipping any "C" records in between.
+                        If Index > 1 And Label3Base(Index - 1) <> "[STORED]" And CorWBase(Index - 1) = "W" Then
+                            ' WattsPoint is only set by "W" records, so a segment is drawn only
+                            ' from a "W" record just before this one.
                             Passed_Graphics_Object.DrawLine(penAnalyze, WattsPoint.X, WattsPoint.Y, tmpPointBase.X, tmpPointBase.Y)
                         End If
                         WattsPoint = tmpPointBase
@@ -279,9 +279,9 @@ Partial Public Class Form1
                         Passed_Graphics_Object.DrawLine(penAnalyze, tmpPointBase.X, tmpPointBase.Y, tmpPointBase.X + 1, tmpPointBase.Y)
 
                         If Index > 1 And Label3Base(Index - 1) <> "[STORED]" Then
-                            Passed_Graphics_Object.DrawLine(penAnalyze, AccumulatedCurrentPoint.X, AccumulatedCurrentPoint.Y, tmpPointBase.X, tmpPointBase.Y)
+                            Passed_Graphics_Object.DrawLine(penAnalyze, mAPoint.X, mAPoint.Y, tmpPointBase.X, tmpPointBase.Y)
                         End If
-                        AccumulatedCurrentPoint = tmpPointBase
+                        mAPoint = tmpPointBase
                     End If
 
                     'DO HP FIRST
@@ -301,7 +301,7 @@ Partial Public Class Form1
 
                         Passed_Graphics_Object.DrawLine(penAnalyze, tmpPointBase.X, tmpPointBase.Y, tmpPointBase.X + 1, tmpPointBase.Y)
 
-                        If Index > 1 And Label3Base(Index - 1) <> "[STORED]" Then
+                        If Index > 1 And Label3Base(Index - 1) <> "[STORED]" And CorWBase(Index - 1) = "W" Then
                             ' HPPoint is only set by "W" records, so horsepower segments link "W"
                             ' records only.
                             Passed_Graphics_Object.DrawLine(penAnalyze, HPPoint.X, HPPoint.Y, tmpPointBase.X, tmpPointBase.Y)
@@ -513,7 +513,7 @@ Partial Public Class Form1
 
                         Passed_Graphics_Object.DrawLine(penAnalyze, tmpPointCompare.X, tmpPointCompare.Y, tmpPointCompare.X + 1, tmpPointCompare.Y)
 
-                        If Index > 1 And Label3Compare(Index - 1) <> "[STORED]" Then
+                        If Index > 1 And Label3Compare(Index - 1) <> "[STORED]" And CorWCompare(Index - 1) = "W" Then
                             Passed_Graphics_Object.DrawLine(penAnalyze, WattsPoint.X, WattsPoint.Y, tmpPointCompare.X, tmpPointCompare.Y)
                         End If
                         WattsPoint = tmpPointCompare
@@ -559,9 +559,9 @@ Partial Public Class Form1
                         Passed_Graphics_Object.DrawLine(penAnalyze, tmpPointCompare.X, tmpPointCompare.Y, tmpPointCompare.X + 1, tmpPointCompare.Y)
 
                         If Index > 1 And Label3Compare(Index - 1) <> "[STORED]" Then
-                            Passed_Graphics_Object.DrawLine(penAnalyze, AccumulatedCurrentPoint.X, AccumulatedCurrentPoint.Y, tmpPointCompare.X, tmpPointCompare.Y)
+                            Passed_Graphics_Object.DrawLine(penAnalyze, mAPoint.X, mAPoint.Y, tmpPointCompare.X, tmpPointCompare.Y)
                         End If
-                        AccumulatedCurrentPoint = tmpPointCompare
+                        mAPoint = tmpPointCompare
                     End If
 
                     'DO HP FIRST
@@ -581,10 +581,10 @@ Partial Public Class Form1
 
                         Passed_Graphics_Object.DrawLine(penAnalyze, tmpPointCompare.X, tmpPointCompare.Y, tmpPointCompare.X + 1, tmpPointCompare.Y)
 
-                        If Index > 1 And Label3Compare(Index - 1) <> "[STORED]" Then
+                        If Index > 1 And Label3Compare(Index - 1) <> "[STORED]" And CorWCompare(Index - 1) = "W" Then
                             ' HPPoint may still hold the last base horsepower point. At comparison
-                            ' index 1 the Index > 1 test prevents a segment from being drawn to
-                            ' it.
+                            ' index 1 the Index > 1 test, and after "C" records the CorWCompare
+                            ' test, prevent a segment from being drawn to it.
                             Passed_Graphics_Object.DrawLine(penAnalyze, HPPoint.X, HPPoint.Y, tmpPointCompare.X, tmpPointCompare.Y)
                         End If
 

@@ -38,7 +38,7 @@ Partial Public Class Form1
         If OFD.ShowDialog = DialogResult.OK Then
             tbxAnalyzeBaseFileName.Text = OFD.FileName
 
-            Dim objReaderBase As System.IO.StreamReader = System.IO.File.OpenText(tbxAnalyzeBaseFileName.Text)
+            Using objReaderBase As System.IO.StreamReader = System.IO.File.OpenText(tbxAnalyzeBaseFileName.Text)
             Do While objReaderBase.Peek() >= 0
                 tbase = objReaderBase.ReadLine()
                 ' Fields stay Object and convert on assignment. A field that cannot convert to the
@@ -243,6 +243,7 @@ Partial Public Class Form1
 
                 End If
             Loop
+            End Using
             ' The compare panel is shown only after a file was chosen.
             pnlAnalyzeConfigCompare.Visible = True
 

@@ -46,6 +46,7 @@ Partial Public Class Form1
         If AnalyzeFilename.ShowDialog = DialogResult.OK Then
             tbxAnalyzeCompareFileName.Text = AnalyzeFilename.FileName
             FileOpen = System.IO.File.OpenText(tbxAnalyzeCompareFileName.Text)
+            Using FileOpen
             Dim RawData() As Object
             Do While FileOpen.Peek() >= 0
                 RawAnalyzeData = FileOpen.ReadLine()
@@ -224,6 +225,7 @@ Partial Public Class Form1
                     End If
                 End If
             Loop
+            End Using
         End If
         ' This runs even when the dialog is cancelled, so the graph redraws with the axis maxima
         ' already reset.

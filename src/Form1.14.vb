@@ -113,7 +113,7 @@ Partial Public Class Form1
                     End If
                 Next
 
-                ' The Amp HR labels are left out here; they are shown only by the "W" branches
+                ' The Watt HR labels are left out here; they are shown only by the "W" branches
                 ' below.
                 lblMouseBaseAmps.Visible = True
                 lblMouseBaseInput_Watts.Visible = True
@@ -205,7 +205,7 @@ Partial Public Class Form1
                             ' "W" samples.
                             With lblMouseBasemAhr
                                 .Visible = True
-                                .Text = "Amp HR: " & Format(WattHoursBase(PointLocationArrayBase), "###0.000")
+                                .Text = "Watt HR: " & Format(WattHoursBase(PointLocationArrayBase), "###0.000")
                             End With
                         End If
 
@@ -264,7 +264,7 @@ Partial Public Class Form1
                             End If
                             With lblMouseComparemAhr
                                 .Visible = True
-                                .Text = "Amp HR: " & Format(WattHoursCompare(PointLocationArrayCompare), "###0.000")
+                                .Text = "Watt HR: " & Format(WattHoursCompare(PointLocationArrayCompare), "###0.000")
                             End With
                         End If
 
@@ -272,7 +272,7 @@ Partial Public Class Form1
                 Catch ErrorCheck2
                 End Try
 
-            ' Also hides pnlAnalyzeGraphMouseClick and both Amp HR labels, which the left click
+            ' Also hides pnlAnalyzeGraphMouseClick and both Watt HR labels, which the left click
             ' does not touch.
             Case MouseButtons.Right
 

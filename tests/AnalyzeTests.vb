@@ -9,7 +9,7 @@ Public Class AnalyzeTests
 
     ' A wattmeter run, one line a second for two minutes, with a stored line without a time.
     Private Shared ReadOnly WattFile As String = Write(Enumerable.Range(0, 120).Select(
-        Function(s) String.Format("W,30,C,Pwr ,5,Const  ,12.1,60.5,0.08,0,{0},{1},{2}", s \ 60, s Mod 60, s * 5 / 3600.0)).Concat(
+        Function(s) String.Format("W,30,C,Pwr ,5,Const  ,12.1,60.5,0.08,0,{0},{1},{2}", s \ 60, s Mod 60, s * 60.5 / 3600.0)).Concat(
         {"W,30,C,Pwr ,5,Const  ,12.1,60.5,0.08,[STORED], , ,0.2"}))
 
     Private Shared Function Write(ByVal lines As IEnumerable(Of String)) As String
@@ -80,6 +80,46 @@ Public Class AnalyzeTests
                 form.cbxAnalyzeCompareGraphs.Checked = False
                 Assert.Equal(5, Value(Of Integer)(form, "NumberOfAnalyzeAxes"))
                 Assert.False(form.pnlAnalyzeConfigCompare.Visible)
+
+                ' Both files are closed once they are read.
+                For Each read As String In {ChargeFile, WattFile}
+                    File.Open(read, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Dispose()
+                Next
+            End Sub)
+    End Sub
+
+    ' Charge lines for half a minute, at 0 mA with the mAh near the top of its scale, then
+    ' wattmeter lines from a minute and a half on, at 0 A.
+    Private Shared ReadOnly MixedFile As String = Write(Enumerable.Range(0, 16).Select(
+        Function(s) String.Format("C,12,Charging,13.8,30,C,0,{0},0,0,{1}", If(s < 15, 100, 149), s * 2)).Concat(Enumerable.Range(45, 16).Select(
+        Function(s) String.Format("W,30,C,Pwr ,0,Const  ,12.1,60.5,0.08,0,{0},{1},0", s * 2 \ 60, s * 2 Mod 60))))
+
+    ' Prints the Analyze graph to a page image, as Print Preview does.
+    Private Shared Function PrintedPage(ByVal form As Norteza.Form1) As Bitmap
+        Dim preview As New Printing.PreviewPrintController()
+        form.PrintXtremaDocumentAnalyze.PrintController = preview
+        form.PrintXtremaDocumentAnalyze.Print()
+        Return CType(preview.GetPreviewPageInfo()(0).Image, Bitmap)
+    End Function
+
+    <Fact>
+    Public Sub AmpsOfWattmeterLinesJoinTheAmpsOfTheLinesBefore()
+        FormRunner.RunForm(
+            Sub(form)
+                form.TabControlMain.SelectedIndex = 3
+                Open(form.btnAnalyzeBase, MixedFile)
+                Open(form.btnAnalyzeCompare, MixedFile)
+                form.btnAnalyxeCompareSelectAll.PerformClick()
+                ' Between the two runs no amps line, base or compare, may leave the bottom.
+                Dim page As Bitmap = PrintedPage(form)
+                Dim offset() As Integer = Value(Of Integer())(form, "AnalyzeGraphOffset")
+                Dim span As Integer = (offset(14) - offset(13)) \ Value(Of Integer)(form, "XAxesAnalyzeMax")
+                Dim amps() As Integer = {form.tbxAnalyzeBaseAmps.BackColor.ToArgb(), form.tbxAnalyzeCompareAmps.BackColor.ToArgb()}
+                For x As Integer = offset(13) + span * 40 \ 60 To offset(13) + span * 80 \ 60
+                    For y As Integer = 0 To page.Height \ 2
+                        Assert.DoesNotContain(page.GetPixel(x, y).ToArgb(), amps)
+                    Next
+                Next
             End Sub)
     End Sub
 
@@ -119,7 +159,7 @@ Public Class AnalyzeTests
                 Assert.Equal("Time: 00:01:00" & vbNewLine, form.lblMouseTitle.Text)
                 Assert.Equal({"Volts: 12.60", "Milliamps: 940", "Temp: 30", "InputVolts: 13.80", "mAh: 60"},
                              {form.lblMouseBaseVolts.Text, form.lblMouseBaseAmps.Text, form.lblMouseBaseTemp.Text, form.lblMouseBaseInput_Watts.Text, form.lblMouseBasemAh_HP.Text})
-                Assert.Equal({"Volts: 12.10", "Amps: 5", "Temp: 30", "Watts: 60.5", "HP: 0.08", "Amp HR: 0.083"},
+                Assert.Equal({"Volts: 12.10", "Amps: 5", "Temp: 30", "Watts: 60.5", "HP: 0.08", "Watt HR: 1.008"},
                              {form.lblMouseCompareVolts.Text, form.lblMouseCompareAmps.Text, form.lblMouseCompareTemp.Text, form.lblMouseCompareInput_Watts.Text, form.lblMouseComparemAh_HP.Text, form.lblMouseComparemAhr.Text})
 
                 ' A time with no reading leaves the readout blank.
