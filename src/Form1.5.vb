@@ -85,7 +85,8 @@ Partial Public Class Form1
 
     Private Sub Initialize_Capture_Graph()
         ' Anything drawn through this Graphics is not retained; the next repaint of the panel
-        ' clears it.
+        ' clears it. The one it replaces is released first.
+        If objGraphicsCapture IsNot Nothing Then objGraphicsCapture.Dispose()
         objGraphicsCapture = pnlCaptureGraph.CreateGraphics()
     End Sub
 
@@ -263,9 +264,13 @@ Partial Public Class Form1
                 Next
             End If
         Next
+        fontNormal.Dispose()
+        fontBold.Dispose()
+        brushText.Dispose()
     End Sub
 
     Private Sub Initialize_Analyze_Graph()
+        If objGraphicsAnalyze IsNot Nothing Then objGraphicsAnalyze.Dispose()
         objGraphicsAnalyze = pnlAnalyzeGraph.CreateGraphics()
     End Sub
 

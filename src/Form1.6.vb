@@ -396,6 +396,9 @@ Partial Public Class Form1
                 Next
             End If
         Next
+        fntFont.Dispose()
+        fntFont_Bold.Dispose()
+        fntBrush.Dispose()
 
     End Sub
 
@@ -463,16 +466,8 @@ Partial Public Class Form1
 
         Dim WelcomeFileName As String
 
-        ' The welcome file path is built from the process command line rather than from a folder
-        ' setting.
-        WelcomeFileName = System.Environment.CommandLine.ToString
-        WelcomeFileName = RTrim(WelcomeFileName)
-
-        ' Keeps the text from the second character to 14 characters before the end. This assumes a
-        ' quoted program path whose last 14 characters are the trailing part to strip; what
-        ' remains is taken as the folder for the welcome file.
-        WelcomeFileName = Mid(WelcomeFileName, 2, Len(WelcomeFileName) - 15)
-        WelcomeFileName = WelcomeFileName & "emoclew.rtf"
+        ' The welcome file lies in the program's folder.
+        WelcomeFileName = Path.Combine(Application.StartupPath, "emoclew.rtf")
 
         If File.Exists(WelcomeFileName) Then
             rtbWelcome.LoadFile(WelcomeFileName)
