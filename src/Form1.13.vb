@@ -5,8 +5,6 @@ Imports Microsoft.VisualBasic.FileIO.TextFieldParser
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "ADVANCED SETUP FUNCTION -------------------------------------------------------------------------"
-#End Region
 #Region "ANALYZE DATA FUNCTION -------------------------------------------------------------------------"
     ' ANALYZE COMPARE SECTION
     ' DECLARE VARIABLES JUST FOR THE ANALYZE SECTION OF THE PROGRAM

@@ -25,17 +25,4 @@ Partial Public Class Form1
 
 #End Region
 
-#Region " Speed Log"
-
-
-#End Region
-
-#Region " Control Handlers"
-
-#Region " Analyze Panel Handlers"
-
-#End Region
-
-#End Region
-
 End Class

@@ -4,10 +4,6 @@ Option Explicit On
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
     Private Sub lnkTME_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkZENVARO.LinkClicked
         System.Diagnostics.Process.Start("www.maker-site.example")
     End Sub
@@ -273,20 +269,5 @@ Partial Public Class Form1
         If objGraphicsAnalyze IsNot Nothing Then objGraphicsAnalyze.Dispose()
         objGraphicsAnalyze = pnlAnalyzeGraph.CreateGraphics()
     End Sub
-
-
-    'DECLARATIONS
-
-
-    'GLOBAL GRAPHICS VARIABLES: CAPTURE MODE
-
-
-
-    'GLOBAL GRAPHICS VARIABLES: ANALYZE MODE
-    '(limits for analyze mode are user-inputed)
-    'and the new lines will be drawn from the begining set of points
-    'or false for normal functioning continuing where the previous graph ended
-
-    'Flags for which axes are requested
 
 End Class

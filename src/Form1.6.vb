@@ -10,40 +10,6 @@ Imports System.Windows
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region " Check Com Ports "
-
-
-#End Region
-
-#Region " Setup and Exit "
-
-
-#End Region
-
-#Region " Menus "
-
-
-#End Region
-
-#Region " Menu File "
-
-
-#End Region
-
-#Region " About "
-
-
-#End Region
-
-#Region " Configure Com Ports "
-
-#End Region
-
-#Region " Capture  "
-
-
-#End Region
-
 #Region " Analyze  "
 
 #Region " Refresh Analyze Graph "
@@ -407,11 +373,6 @@ Partial Public Class Form1
 
 #End Region
 
-#Region " Update "
-
-
-#End Region
-
 #Region " Custom Subroutines "
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -628,10 +589,6 @@ Partial Public Class Form1
 
 
     End Sub
-
-#End Region
-
-#Region " Custom Functions "
 
 #End Region
 

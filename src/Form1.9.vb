@@ -2,8 +2,6 @@ Imports System.IO.Ports
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    'Declarations
-
     ''' <summary>
     ''' Draws one segment per checked series from each sample back to the one before it, for indexes
     ''' 1 through PointIndexToArray. A reading beyond an axis grows that axis and calls
