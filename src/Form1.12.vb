@@ -124,7 +124,7 @@ Partial Public Class Form1
                     ' Elapsed time in minutes plus one, rounded to Integer. For example, 1 h 2 min
                     ' 30 s is 3750 s, which gives 62.5 + 1 = 63.5 and rounds to 64. Each row
                     ' overwrites this, so the last timed row sets it.
-                    tmpXAxesAnalyzeBaseMax = ((((HoursBase(PointIndexToArrayBase) * 60 * 60) + (MinutesBase(PointIndexToArrayBase) * 60) + (SecondsBase(PointIndexToArrayBase))) / 60) + 1) * 1
+                    tmpXAxesAnalyzeBaseMax = (((HoursBase(PointIndexToArrayBase) * 60 * 60) + (MinutesBase(PointIndexToArrayBase) * 60) + (SecondsBase(PointIndexToArrayBase))) / 60) + 1
 
                     ' The shared X axis takes the longer of the base and compare files.
                     If tmpXAxesAnalyzeBaseMax > tmpXAxesAnalyzeCompareMax Then
@@ -231,7 +231,7 @@ Partial Public Class Form1
 
                         End Try
 
-                        tmpXAxesAnalyzeBaseMax = ((((HoursBase(PointIndexToArrayBase) * 60 * 60) + (MinutesBase(PointIndexToArrayBase) * 60) + (SecondsBase(PointIndexToArrayBase))) / 60) + 1) * 1
+                        tmpXAxesAnalyzeBaseMax = (((HoursBase(PointIndexToArrayBase) * 60 * 60) + (MinutesBase(PointIndexToArrayBase) * 60) + (SecondsBase(PointIndexToArrayBase))) / 60) + 1
 
                         If tmpXAxesAnalyzeBaseMax > tmpXAxesAnalyzeCompareMax Then
                             XAxesAnalyzeMax = tmpXAxesAnalyzeBaseMax

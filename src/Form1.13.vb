@@ -54,7 +54,7 @@ Partial Public Class Form1
                 ' + 2, which always leaves two spare slots at the end. Only CorWCompare grows on
                 ' every row. The series arrays grow only on rows of their own type, and rows of
                 ' the other type leave 0 or Nothing.
-                ReDim Preserve CorWCompare(CInt(PointIndexToArrayCompare + 2))
+                ReDim Preserve CorWCompare(PointIndexToArrayCompare + 2)
                 CorWCompare(PointIndexToArrayCompare) = RawData(0)
                 ' The first field picks the row layout: "C" rows hold volts, label, input volts,
                 ' temp, temp text, milliamps, mAh and h/m/s, while "W" rows use the layout below.
@@ -82,7 +82,7 @@ Partial Public Class Form1
                         Draw_Analyze_Graph(objGraphicsAnalyze)
                         AnalyzeCompareLabelConfig = True
                     End If
-                    ReDim Preserve VoltsCompare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve VoltsCompare(PointIndexToArrayCompare + 2)
                     ' RawData holds strings, so each assignment converts the text to a number. A
                     ' non-numeric or missing field throws here, and the load stops part way.
                     VoltsCompare(PointIndexToArrayCompare) = RawData(1)
@@ -92,41 +92,41 @@ Partial Public Class Form1
                     If VoltsCompare(PointIndexToArrayCompare) > YAxesAnalyzeCompareMax(1) Then
                         YAxesAnalyzeCompareMax(1) = VoltsCompare(PointIndexToArrayCompare) * 1.2
                     End If
-                    ReDim Preserve LabelCompare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve LabelCompare(PointIndexToArrayCompare + 2)
                     LabelCompare(PointIndexToArrayCompare) = RawData(2)
-                    ReDim Preserve InputVoltageCompare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve InputVoltageCompare(PointIndexToArrayCompare + 2)
                     InputVoltageCompare(PointIndexToArrayCompare) = RawData(3)
                     If InputVoltageCompare(PointIndexToArrayCompare) > YAxesAnalyzeCompareMax(4) Then
                         YAxesAnalyzeCompareMax(4) = InputVoltageCompare(PointIndexToArrayCompare) * 1.4
                     End If
-                    ReDim Preserve TempCompare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve TempCompare(PointIndexToArrayCompare + 2)
                     TempCompare(PointIndexToArrayCompare) = RawData(4)
                     If TempCompare(PointIndexToArrayCompare) > YAxesAnalyzeCompareMax(3) Then
                         YAxesAnalyzeCompareMax(3) = TempCompare(PointIndexToArrayCompare) * 1.1
                     End If
-                    ReDim Preserve TempCharCompare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve TempCharCompare(PointIndexToArrayCompare + 2)
                     TempCharCompare(PointIndexToArrayCompare) = RawData(5)
-                    ReDim Preserve mACompare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve mACompare(PointIndexToArrayCompare + 2)
                     mACompare(PointIndexToArrayCompare) = RawData(6)
                     If mACompare(PointIndexToArrayCompare) > YAxesAnalyzeCompareMax(2) Then
                         YAxesAnalyzeCompareMax(2) = mACompare(PointIndexToArrayCompare) * 1.2
                     End If
-                    ReDim Preserve AccumulatedCurrentCompare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve AccumulatedCurrentCompare(PointIndexToArrayCompare + 2)
                     AccumulatedCurrentCompare(PointIndexToArrayCompare) = RawData(7)
                     If AccumulatedCurrentCompare(PointIndexToArrayCompare) > YAxesAnalyzeCompareMax(5) Then
                         YAxesAnalyzeCompareMax(5) = AccumulatedCurrentCompare(PointIndexToArrayCompare) * 1.5
                     End If
-                    ReDim Preserve HoursCompare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve HoursCompare(PointIndexToArrayCompare + 2)
                     HoursCompare(PointIndexToArrayCompare) = RawData(8)
-                    ReDim Preserve MinutesCompare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve MinutesCompare(PointIndexToArrayCompare + 2)
                     MinutesCompare(PointIndexToArrayCompare) = RawData(9)
-                    ReDim Preserve SecondsCompare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve SecondsCompare(PointIndexToArrayCompare + 2)
                     SecondsCompare(PointIndexToArrayCompare) = RawData(10)
                     ' The value is elapsed minutes plus one, stored as Integer. For example, 1 h 0
                     ' m 0 s gives 3600 / 60 + 1 = 61. It is overwritten on every row, so the last
                     ' row's time sets the span. The shared X axis then takes the larger of this
                     ' and the base file's span.
-                    tmpXAxesAnalyzeCompareMax = ((((HoursCompare(PointIndexToArrayCompare) * 60 * 60) + (MinutesCompare(PointIndexToArrayCompare) * 60) + SecondsCompare(PointIndexToArrayCompare)) / 60 + 1) * 1)
+                    tmpXAxesAnalyzeCompareMax = (((HoursCompare(PointIndexToArrayCompare) * 60 * 60) + (MinutesCompare(PointIndexToArrayCompare) * 60) + SecondsCompare(PointIndexToArrayCompare)) / 60 + 1)
                     If tmpXAxesAnalyzeCompareMax > tmpXAxesAnalyzeBaseMax Then
                         XAxesAnalyzeMax = tmpXAxesAnalyzeCompareMax
                     Else
@@ -150,46 +150,46 @@ Partial Public Class Form1
                         Draw_Analyze_Graph(objGraphicsAnalyze)
                         AnalyzeCompareLabelConfig = True
                     End If
-                    ReDim Preserve TempCompare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve TempCompare(PointIndexToArrayCompare + 2)
                     TempCompare(PointIndexToArrayCompare) = RawData(1)
                     If TempCompare(PointIndexToArrayCompare) > YAxesAnalyzeCompareMax(3) Then
                         YAxesAnalyzeCompareMax(3) = TempCompare(PointIndexToArrayCompare) * 1.1
                     End If
-                    ReDim Preserve TempCharCompare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve TempCharCompare(PointIndexToArrayCompare + 2)
                     TempCharCompare(PointIndexToArrayCompare) = RawData(2)
-                    ReDim Preserve LabelCompare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve LabelCompare(PointIndexToArrayCompare + 2)
                     LabelCompare(PointIndexToArrayCompare) = RawData(3)
                     '  ADD AMPS
-                    ReDim Preserve AccumulatedCurrentCompare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve AccumulatedCurrentCompare(PointIndexToArrayCompare + 2)
                     AccumulatedCurrentCompare(PointIndexToArrayCompare) = RawData(4)
                     ' In "W" rows the amps field goes into AccumulatedCurrentCompare and scales
                     ' axis 2, the one labelled "Amps".
                     If AccumulatedCurrentCompare(PointIndexToArrayCompare) > YAxesAnalyzeCompareMax(2) Then
                         YAxesAnalyzeCompareMax(2) = AccumulatedCurrentCompare(PointIndexToArrayCompare) * 1.4
                     End If
-                    ReDim Preserve Label2Compare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve Label2Compare(PointIndexToArrayCompare + 2)
                     Label2Compare(PointIndexToArrayCompare) = RawData(5)
-                    ReDim Preserve VoltsCompare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve VoltsCompare(PointIndexToArrayCompare + 2)
                     VoltsCompare(PointIndexToArrayCompare) = RawData(6)
                     If VoltsCompare(PointIndexToArrayCompare) > YAxesAnalyzeCompareMax(1) Then
                         YAxesAnalyzeCompareMax(1) = VoltsCompare(PointIndexToArrayCompare) * 1.4
                     End If
-                    ReDim Preserve WattsCompare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve WattsCompare(PointIndexToArrayCompare + 2)
                     WattsCompare(PointIndexToArrayCompare) = RawData(7)
                     If WattsCompare(PointIndexToArrayCompare) > YAxesAnalyzeCompareMax(4) Then
                         YAxesAnalyzeCompareMax(4) = WattsCompare(PointIndexToArrayCompare) * 1.5
                     End If
                     '  ADD HP
-                    ReDim Preserve HPCompare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve HPCompare(PointIndexToArrayCompare + 2)
                     HPCompare(PointIndexToArrayCompare) = RawData(8)
                     If HPCompare(PointIndexToArrayCompare) > YAxesAnalyzeCompareMax(5) Then
                         YAxesAnalyzeCompareMax(5) = HPCompare(PointIndexToArrayCompare) * 1.3
                     End If
-                    ReDim Preserve Label3Compare(CInt(PointIndexToArrayCompare + 2))
-                    ReDim Preserve HoursCompare(CInt(PointIndexToArrayCompare + 2))
-                    ReDim Preserve MinutesCompare(CInt(PointIndexToArrayCompare + 2))
-                    ReDim Preserve SecondsCompare(CInt(PointIndexToArrayCompare + 2))
-                    ReDim Preserve WattHoursCompare(CInt(PointIndexToArrayCompare + 2))
+                    ReDim Preserve Label3Compare(PointIndexToArrayCompare + 2)
+                    ReDim Preserve HoursCompare(PointIndexToArrayCompare + 2)
+                    ReDim Preserve MinutesCompare(PointIndexToArrayCompare + 2)
+                    ReDim Preserve SecondsCompare(PointIndexToArrayCompare + 2)
+                    ReDim Preserve WattHoursCompare(PointIndexToArrayCompare + 2)
                     ' If the second character of field 9 is "S", field 9 is a text label and the
                     ' row carries no time. The X axis is then not updated for this row.
                     If Mid(RawData(9), 2, 1) = "S" Then
@@ -214,7 +214,7 @@ Partial Public Class Form1
                         Catch ex2 As Exception
 
                         End Try
-                        tmpXAxesAnalyzeCompareMax = ((((HoursCompare(PointIndexToArrayCompare) * 60 * 60) + (MinutesCompare(PointIndexToArrayCompare) * 60) + SecondsCompare(PointIndexToArrayCompare)) / 60 + 1) * 1)
+                        tmpXAxesAnalyzeCompareMax = (((HoursCompare(PointIndexToArrayCompare) * 60 * 60) + (MinutesCompare(PointIndexToArrayCompare) * 60) + SecondsCompare(PointIndexToArrayCompare)) / 60 + 1)
                         If tmpXAxesAnalyzeCompareMax > tmpXAxesAnalyzeBaseMax Then
                             XAxesAnalyzeMax = tmpXAxesAnalyzeCompareMax
                         Else

@@ -356,9 +356,6 @@ Partial Public Class Form1
                 PrintXtremaDialog.ShowDialog()
         End Select
 
-        Dim I As Integer
-
-
     End Sub
 
     Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
@@ -396,8 +393,6 @@ Partial Public Class Form1
 
                 End If
         End Select
-        Dim I As Integer
-
 
     End Sub
 

@@ -252,7 +252,7 @@ Partial Public Class Form1
                     dblMinutes = XAxesCaptureMax * dblFraction
                     ' Minutes become hh:mm:ss. With XAxesCaptureMax 150 and fraction 0.9, 135
                     ' minutes gives 02:15:00.
-                    strText = Format(Int(Int(dblMinutes / 60)), "00") & ":" & Format(Int((dblMinutes / 60 - Int(dblMinutes / 60)) * 60), "00") & ":" & Format(Int((dblMinutes - Int(dblMinutes)) * 60), "00")
+                    strText = Format(Int(dblMinutes / 60), "00") & ":" & Format(Int((dblMinutes / 60 - Int(dblMinutes / 60)) * 60), "00") & ":" & Format(Int((dblMinutes - Int(dblMinutes)) * 60), "00")
                     dblTickX = (CaptureGraphOffset(8) - CaptureGraphOffset(7)) * dblFraction + CaptureGraphOffset(7)
                     intTickX = CInt(dblTickX)
                     Passed_Graphics_Object.DrawLine(penCapture, intTickX, Passed_Graphics_Object.VisibleClipBounds.Height - CaptureGraphOffset(0) - 5, intTickX, Passed_Graphics_Object.VisibleClipBounds.Height - CaptureGraphOffset(0) + 5)

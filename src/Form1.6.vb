@@ -25,8 +25,6 @@ Partial Public Class Form1
         Dim fntFont As System.Drawing.Font = New System.Drawing.Font("Arial", 8)
         Dim fntFont_Bold As System.Drawing.Font = New System.Drawing.Font("Arial", 8, Drawing.FontStyle.Bold)
         Dim fntBrush As System.Drawing.SolidBrush = New System.Drawing.SolidBrush(Color.Black)
-        Dim lin1 As System.Drawing.Pen
-        Dim XAxis As Integer
         Dim YAxis As Integer
         Dim Str1 As String = "Graph Title"
         Dim i As Integer = 0
@@ -129,10 +127,6 @@ Partial Public Class Form1
             End If
         End If
 
-
-        If NumberOfAnalyzeAxes <= 0 Then
-        Else
-        End If
 
         ' Base axes sit 25 px apart from the left edge, e.g. three axes at x = 25, 50, 75.
         For i = 1 To NumberOfAnalyzeAxes
@@ -345,12 +339,10 @@ Partial Public Class Form1
                     ' end, and the right end itself gets no tick.
                     PercentOfRangeForTemp = 1 - j / 10
                     Number1 = XAxesAnalyzeMax * PercentOfRangeForTemp
-                    Number1ForTemp = XAxesAnalyzeMax * PercentOfRangeForTemp
-                    Str1 = Number1ForTemp.ToString & " Min"
                     ' The value is in minutes and is shown as hh:mm:ss: hours = Int(N / 60),
                     ' minutes = fractional part of N / 60 times 60, seconds = fractional part of N
                     ' times 60. N = 125.5 gives 02:05:30.
-                    DataForY_Axes = Format(Int(Int(Number1 / 60)), "00") & ":" & Format(Int((Number1 / 60 - Int(Number1 / 60)) * 60), "00") & ":" & Format(Int((Number1 - Int(Number1)) * 60), "00")
+                    DataForY_Axes = Format(Int(Number1 / 60), "00") & ":" & Format(Int((Number1 / 60 - Int(Number1 / 60)) * 60), "00") & ":" & Format(Int((Number1 - Int(Number1)) * 60), "00")
 
 
                     ' Tick x position = start + (end - start) * fraction along the time axis.
@@ -585,8 +577,6 @@ Partial Public Class Form1
                 pnlAnalyzeBoxOuter.BringToFront()
 
         End Select
-        Dim i As Integer
-
 
     End Sub
 
