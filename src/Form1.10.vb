@@ -1,14 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports System
-Imports System.EventArgs
-Imports System.Math
-Imports System.Resources
-Imports System.Runtime.InteropServices
-Imports System.Drawing
-Imports System.Drawing.Drawing2D
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

@@ -1,10 +1,4 @@
-Imports Microsoft.VisualBasic.FileIO
-Imports System
-Imports System.String
-Imports System.IO.Ports
 Imports System.Threading
-Imports System.Math
-Imports System.Drawing.Drawing2D
 
 
 Partial Public Class Form1

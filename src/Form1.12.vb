@@ -1,10 +1,3 @@
-Imports System.Math
-Imports VB = Microsoft.VisualBasic
-Imports System.Drawing.Printing
-Imports System.Timers
-Imports Microsoft.Win32
-Imports System.Drawing.Imaging
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

@@ -1,7 +1,3 @@
-Imports System.IO
-Imports System.IO.Ports
-Imports System.Runtime.Serialization.Formatters.Binary
-Imports Microsoft.VisualBasic.FileIO.TextFieldParser
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

@@ -1,9 +1,3 @@
-Imports System
-Imports System.Drawing.Printing
-Imports System.Data.SqlClient
-Imports System.io
-Imports System.Data.OleDb
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

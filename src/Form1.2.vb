@@ -1,9 +1,3 @@
-Imports System.IO.Ports
-Imports System.IO
-Imports System
-Imports Microsoft.VisualBasic
-
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

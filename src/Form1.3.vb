@@ -1,10 +1,3 @@
-Imports System
-Imports System.IO.Ports
-Imports System.Drawing
-Imports System.Drawing.Printing
-Imports System.Drawing.Color
-
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

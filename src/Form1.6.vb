@@ -1,9 +1,6 @@
 #Region " Imports and #define(s)  "
 
-Imports System
 Imports System.IO
-Imports System.IO.Ports
-Imports System.Windows
 
 #End Region
 

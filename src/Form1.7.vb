@@ -1,11 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports System.Drawing.Drawing2D
-Imports System.IO.Ports
-Imports System.Drawing.Printing
-Imports System.Threading
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
