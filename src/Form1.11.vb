@@ -8,7 +8,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Same three steps as Refresh_Capture_Graph: clear, redraw the graph, then set RefreshPoints.
     ''' </summary>
-    Private Sub Button1_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub btnRefreshCaptureGraph_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRefreshCaptureGraph.Click
 
         objGraphicsCapture.Clear(Color.White)
         Draw_Capture_Graph(objGraphicsCapture)
@@ -95,7 +95,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub btnPrev_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrev.Click
+    Private Sub btnPrev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrev.Click
 
         ' Steps back by SubtractArray records and clamps at 1, so the lowest record position is 1,
         ' never 0 or negative.
@@ -108,12 +108,12 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub btnNext_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
+    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
 
         UpdateCheckboxes()
     End Sub
 
-    Private Sub btnCheckCOMPort_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheckCOMPort.Click
+    Private Sub btnCheckCOMPort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheckCOMPort.Click
 
         'Call "Check COM Ports"
 
@@ -141,13 +141,13 @@ Partial Public Class Form1
     ''' Any port change hides the completion label and progress bar so an earlier status isn't left
     ''' showing. The text is reset to its default ready for the next update.
     ''' </summary>
-    Private Sub cbxCOMM1_CheckedChanged1(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxCOMM1.CheckedChanged
+    Private Sub cbxCOMM1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxCOMM1.CheckedChanged
 
         Dim temp As Object = 0
 
         lblCompletionStatus.Visible = False
         lblCompletionStatus.Text = "Device Update Successful"
-        ProgressBar1.Visible = False
+        ProgressBarUpdate.Visible = False
 
         If cbxCOMM1.Checked = True Then
             temp = temp + 1
@@ -178,13 +178,13 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub cbxCOMM2_CheckedChanged1(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxCOMM2.CheckedChanged
+    Private Sub cbxCOMM2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxCOMM2.CheckedChanged
 
         Dim temp As Object = 0
 
         lblCompletionStatus.Visible = False
         lblCompletionStatus.Text = "Device Update Successful"
-        ProgressBar1.Visible = False
+        ProgressBarUpdate.Visible = False
 
         If cbxCOMM1.Checked = True Then
             temp = temp + 1
@@ -212,13 +212,13 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub cbxCOMM3_CheckedChanged1(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxCOMM3.CheckedChanged
+    Private Sub cbxCOMM3_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxCOMM3.CheckedChanged
 
         Dim temp As Object = 0
 
         lblCompletionStatus.Visible = False
         lblCompletionStatus.Text = "Device Update Successful"
-        ProgressBar1.Visible = False
+        ProgressBarUpdate.Visible = False
 
         If cbxCOMM1.Checked = True Then
             temp = temp + 1
@@ -246,13 +246,13 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub cbxCOMM4_CheckedChanged1(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxCOMM4.CheckedChanged
+    Private Sub cbxCOMM4_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxCOMM4.CheckedChanged
 
         Dim temp As Object = 0
 
         lblCompletionStatus.Visible = False
         lblCompletionStatus.Text = "Device Update Successful"
-        ProgressBar1.Visible = False
+        ProgressBarUpdate.Visible = False
 
         If cbxCOMM1.Checked = True Then
             temp = temp + 1

@@ -40,13 +40,13 @@ Partial Class Form1
     Friend WithEvents lblMouseBaseTitle As System.Windows.Forms.Label
     Friend WithEvents lblMouseCompareTitle As System.Windows.Forms.Label
     Friend WithEvents PrintMelvavikDialog As System.Windows.Forms.PrintPreviewDialog
-    Friend WithEvents MainMenu As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuFile As System.Windows.Forms.MenuItem
     Friend WithEvents mnuPrintPreview As System.Windows.Forms.MenuItem
     Friend WithEvents mnuPrint As System.Windows.Forms.MenuItem
     Friend WithEvents mnuExit As System.Windows.Forms.MenuItem
     Friend WithEvents PrintMelvavikDocumentCapture As System.Drawing.Printing.PrintDocument
     Friend WithEvents PrintMelvavikDocumentAnalyze As System.Drawing.Printing.PrintDocument
-    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuHelp As System.Windows.Forms.MenuItem
     Friend WithEvents mnuHelpContents As System.Windows.Forms.MenuItem
 
 End Class

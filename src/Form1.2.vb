@@ -212,7 +212,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Bounds of 257 and 2 give 258 rows by 3 columns, since VB bounds are inclusive.
     ''' </summary>
-    Dim TestArray(257, 2) As String
+    Dim FoundPorts(257, 2) As String
 
     'used to detect presence of my timer in am event handling to teminate that event handling loop
     Dim IntmrCaptureReadCommPort As Boolean = False

@@ -29,14 +29,14 @@ Partial Public Class Form1
         Me.cbxCOMM4 = New System.Windows.Forms.CheckBox
         Me.btnNext = New System.Windows.Forms.Button
         Me.tbxReceived = New System.Windows.Forms.TextBox
-        Me.ProgressBar1 = New System.Windows.Forms.ProgressBar
+        Me.ProgressBarUpdate = New System.Windows.Forms.ProgressBar
         Me.lblCompletionStatus = New System.Windows.Forms.Label
         Me.btnLoadXtrema = New System.Windows.Forms.Button
         Me.btnXtremaLoadFile = New System.Windows.Forms.Button
         Me.tbxFileName = New System.Windows.Forms.TextBox
         Me.tabCapture = New System.Windows.Forms.TabPage
         Me.pnlCaptureConfig = New System.Windows.Forms.Panel
-        Me.Button1 = New System.Windows.Forms.Button
+        Me.btnRefreshCaptureGraph = New System.Windows.Forms.Button
         Me.btnXtremaCaptureFile = New System.Windows.Forms.Button
         Me.tbxCaptureFileName = New System.Windows.Forms.TextBox
         Me.lblCaptureColorInstructions = New System.Windows.Forms.Label
@@ -138,11 +138,11 @@ Partial Public Class Form1
         Me.lblMouseComparemAhr = New System.Windows.Forms.Label
         Me.lblMouseTitle = New System.Windows.Forms.Label
         Me.MainMenu1 = New System.Windows.Forms.MainMenu
-        Me.MainMenu = New System.Windows.Forms.MenuItem
+        Me.mnuFile = New System.Windows.Forms.MenuItem
         Me.mnuPrintPreview = New System.Windows.Forms.MenuItem
         Me.mnuPrint = New System.Windows.Forms.MenuItem
         Me.mnuExit = New System.Windows.Forms.MenuItem
-        Me.MenuItem1 = New System.Windows.Forms.MenuItem
+        Me.mnuHelp = New System.Windows.Forms.MenuItem
         Me.mnuHelpContents = New System.Windows.Forms.MenuItem
         Me.mnuAboutNorteZa = New System.Windows.Forms.MenuItem
         Me.tmrDemoCapture = New System.Windows.Forms.Timer(Me.components)
@@ -288,7 +288,7 @@ Partial Public Class Form1
         Me.tabUpdate.BackColor = System.Drawing.Color.White
         Me.tabUpdate.Controls.Add(Me.pnlConfigPorts)
         Me.tabUpdate.Controls.Add(Me.tbxReceived)
-        Me.tabUpdate.Controls.Add(Me.ProgressBar1)
+        Me.tabUpdate.Controls.Add(Me.ProgressBarUpdate)
         Me.tabUpdate.Controls.Add(Me.lblCompletionStatus)
         Me.tabUpdate.Controls.Add(Me.btnLoadXtrema)
         Me.tabUpdate.Controls.Add(Me.btnXtremaLoadFile)
@@ -416,12 +416,12 @@ Partial Public Class Form1
         Me.tbxReceived.TabIndex = 9
         Me.tbxReceived.Text = ""
         '
-        'ProgressBar1
+        'ProgressBarUpdate
         '
-        Me.ProgressBar1.Location = New System.Drawing.Point(32, 352)
-        Me.ProgressBar1.Name = "ProgressBar1"
-        Me.ProgressBar1.Size = New System.Drawing.Size(256, 23)
-        Me.ProgressBar1.TabIndex = 8
+        Me.ProgressBarUpdate.Location = New System.Drawing.Point(32, 352)
+        Me.ProgressBarUpdate.Name = "ProgressBarUpdate"
+        Me.ProgressBarUpdate.Size = New System.Drawing.Size(256, 23)
+        Me.ProgressBarUpdate.TabIndex = 8
         '
         'lblCompletionStatus
         '
@@ -479,7 +479,7 @@ Partial Public Class Form1
         'pnlCaptureConfig
         '
         Me.pnlCaptureConfig.BackColor = System.Drawing.Color.White
-        Me.pnlCaptureConfig.Controls.Add(Me.Button1)
+        Me.pnlCaptureConfig.Controls.Add(Me.btnRefreshCaptureGraph)
         Me.pnlCaptureConfig.Controls.Add(Me.btnXtremaCaptureFile)
         Me.pnlCaptureConfig.Controls.Add(Me.tbxCaptureFileName)
         Me.pnlCaptureConfig.Controls.Add(Me.lblCaptureColorInstructions)
@@ -500,15 +500,15 @@ Partial Public Class Form1
         Me.pnlCaptureConfig.Size = New System.Drawing.Size(728, 90)
         Me.pnlCaptureConfig.TabIndex = 4
         '
-        'Button1
+        'btnRefreshCaptureGraph
         '
-        Me.Button1.BackColor = System.Drawing.Color.Silver
-        Me.Button1.Location = New System.Drawing.Point(616, 8)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(96, 24)
-        Me.Button1.TabIndex = 16
-        Me.Button1.Text = "Button1 Graph"
-        Me.Button1.Visible = False
+        Me.btnRefreshCaptureGraph.BackColor = System.Drawing.Color.Silver
+        Me.btnRefreshCaptureGraph.Location = New System.Drawing.Point(616, 8)
+        Me.btnRefreshCaptureGraph.Name = "btnRefreshCaptureGraph"
+        Me.btnRefreshCaptureGraph.Size = New System.Drawing.Size(96, 24)
+        Me.btnRefreshCaptureGraph.TabIndex = 16
+        Me.btnRefreshCaptureGraph.Text = "Button1 Graph"
+        Me.btnRefreshCaptureGraph.Visible = False
         '
         'btnXtremaCaptureFile
         '
@@ -1450,13 +1450,13 @@ Partial Public Class Form1
         '
         'MainMenu1
         '
-        Me.MainMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MainMenu, Me.MenuItem1})
+        Me.MainMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuFile, Me.mnuHelp})
         '
-        'MainMenu
+        'mnuFile
         '
-        Me.MainMenu.Index = 0
-        Me.MainMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuPrintPreview, Me.mnuPrint, Me.mnuExit})
-        Me.MainMenu.Text = "File"
+        Me.mnuFile.Index = 0
+        Me.mnuFile.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuPrintPreview, Me.mnuPrint, Me.mnuExit})
+        Me.mnuFile.Text = "File"
         '
         'mnuPrintPreview
         '
@@ -1473,11 +1473,11 @@ Partial Public Class Form1
         Me.mnuExit.Index = 2
         Me.mnuExit.Text = "Exit"
         '
-        'MenuItem1
+        'mnuHelp
         '
-        Me.MenuItem1.Index = 1
-        Me.MenuItem1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuHelpContents, Me.mnuAboutNorteZa})
-        Me.MenuItem1.Text = "Help"
+        Me.mnuHelp.Index = 1
+        Me.mnuHelp.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuHelpContents, Me.mnuAboutNorteZa})
+        Me.mnuHelp.Text = "Help"
         '
         'mnuHelpContents
         '

@@ -400,7 +400,7 @@ Partial Public Class Form1
         cbxCOMM4.Visible = False
 
         lblCompletionStatus.Visible = False
-        ProgressBar1.Visible = False
+        ProgressBarUpdate.Visible = False
         tbxReceived.Visible = False
         btnNext.Visible = False
         btnPrev.Visible = False

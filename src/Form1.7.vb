@@ -95,7 +95,7 @@ Partial Public Class Form1
         lblCompletionStatus.Visible = False
         ' Preset to success; the failure paths overwrite it before it is shown at the end.
         lblCompletionStatus.Text = "Device Update Successful"
-        ProgressBar1.Visible = False
+        ProgressBarUpdate.Visible = False
 
         Dim OpenFileDialog1 As New OpenFileDialog
 
@@ -152,7 +152,7 @@ Partial Public Class Form1
 
         lblCompletionStatus.Visible = False
         lblCompletionStatus.Text = "Device Update Successful"
-        ProgressBar1.Visible = False
+        ProgressBarUpdate.Visible = False
 
         ContinueLoadingFile = 1
 
@@ -188,26 +188,26 @@ Partial Public Class Form1
 
             NumberOfPortsSelected = NumberOfPortsSelected + 1
 
-            PortNumberSelected = cbxNumber1
+            PortNumberSelected = PortNumber1
 
         End If
 
         If cbxCOMM2.Checked Then
 
             NumberOfPortsSelected = NumberOfPortsSelected + 1
-            PortNumberSelected = cbxNumber2
+            PortNumberSelected = PortNumber2
         End If
 
         If cbxCOMM3.Checked Then
 
             NumberOfPortsSelected = NumberOfPortsSelected + 1
-            PortNumberSelected = cbxNumber3
+            PortNumberSelected = PortNumber3
         End If
 
         If cbxCOMM4.Checked Then
 
             NumberOfPortsSelected = NumberOfPortsSelected + 1
-            PortNumberSelected = cbxNumber4
+            PortNumberSelected = PortNumber4
         End If
 
         ' Exactly one box must be checked; none and several are both rejected.
@@ -233,9 +233,9 @@ Partial Public Class Form1
 
         lblCompletionStatus.Visible = False
 
-        ProgressBar1.Value = 0
+        ProgressBarUpdate.Value = 0
 
-        ProgressBar1.Visible = True
+        ProgressBarUpdate.Visible = True
 
         TotalLength = Len(FileReadBuffer)
         Blocks = 0
@@ -267,7 +267,7 @@ Partial Public Class Form1
         Catch Except As Exception
 
             lblCompletionStatus.Text = ""
-            ProgressBar1.Visible = False
+            ProgressBarUpdate.Visible = False
             Blocks = 0
 
             MessageBox.Show("  The File is not Formatted Correctly for the Device    ")
@@ -318,7 +318,7 @@ Partial Public Class Form1
                     ProgressPercentage = 100
                 End If
 
-                ProgressBar1.Value = ProgressPercentage
+                ProgressBarUpdate.Value = ProgressPercentage
 
                 WaitForRead = True
 
@@ -453,7 +453,7 @@ Partial Public Class Form1
         ArrayPointer = 1
         MaxArray = 1
 
-        ' Probes ports 1 to 256 one by one on the UI thread. Found ports fill TestArray from row
+        ' Probes ports 1 to 256 one by one on the UI thread. Found ports fill FoundPorts from row
         ' 1, with column 1 the number and column 2 the label, and MaxArray ends one past the last
         ' row. Example: finding COM1 and COM3 leaves MaxArray at 3.
         For i = 1 To ComportMaxArray
@@ -469,8 +469,8 @@ Partial Public Class Form1
 
             If IsPortAvailable(i) Then
 
-                TestArray(MaxArray, 1) = i.ToString()
-                TestArray(MaxArray, 2) = ("COM" + i.ToString())
+                FoundPorts(MaxArray, 1) = i.ToString()
+                FoundPorts(MaxArray, 2) = ("COM" + i.ToString())
 
                 MaxArray = MaxArray + 1
 
@@ -491,8 +491,8 @@ Partial Public Class Form1
         If ArrayPointer < MaxArray Then
 
 
-            cbxCOMM1.Text = TestArray(ArrayPointer, 2)
-            cbxNumber1 = CType(TestArray(ArrayPointer, 1), Integer)
+            cbxCOMM1.Text = FoundPorts(ArrayPointer, 2)
+            PortNumber1 = CType(FoundPorts(ArrayPointer, 1), Integer)
 
             ArrayPointer = ArrayPointer + 1
 
@@ -500,14 +500,14 @@ Partial Public Class Form1
             SubtractArray = 5
         Else
             cbxCOMM1.Visible = False
-            cbxNumber1 = 0
+            PortNumber1 = 0
         End If
 
         If ArrayPointer < MaxArray Then
 
 
-            cbxCOMM2.Text = TestArray(ArrayPointer, 2)
-            cbxNumber2 = CType(TestArray(ArrayPointer, 1), Integer)
+            cbxCOMM2.Text = FoundPorts(ArrayPointer, 2)
+            PortNumber2 = CType(FoundPorts(ArrayPointer, 1), Integer)
 
             ArrayPointer = ArrayPointer + 1
 
@@ -515,14 +515,14 @@ Partial Public Class Form1
             SubtractArray = 6
         Else
             cbxCOMM2.Visible = False
-            cbxNumber2 = 0
+            PortNumber2 = 0
         End If
 
         If ArrayPointer < MaxArray Then
 
 
-            cbxCOMM3.Text = TestArray(ArrayPointer, 2)
-            cbxNumber3 = CType(TestArray(ArrayPointer, 1), Integer)
+            cbxCOMM3.Text = FoundPorts(ArrayPointer, 2)
+            PortNumber3 = CType(FoundPorts(ArrayPointer, 1), Integer)
 
             ArrayPointer = ArrayPointer + 1
 
@@ -530,14 +530,14 @@ Partial Public Class Form1
             SubtractArray = 7
         Else
             cbxCOMM3.Visible = False
-            cbxNumber3 = 0
+            PortNumber3 = 0
         End If
 
         If ArrayPointer < MaxArray Then
 
 
-            cbxCOMM4.Text = TestArray(ArrayPointer, 2)
-            cbxNumber4 = CType(TestArray(ArrayPointer, 1), Integer)
+            cbxCOMM4.Text = FoundPorts(ArrayPointer, 2)
+            PortNumber4 = CType(FoundPorts(ArrayPointer, 1), Integer)
 
             ArrayPointer = ArrayPointer + 1
 
@@ -545,7 +545,7 @@ Partial Public Class Form1
             SubtractArray = 8
         Else
             cbxCOMM4.Visible = False
-            cbxNumber4 = 0
+            PortNumber4 = 0
         End If
 
         If ArrayPointer < MaxArray Then
@@ -789,28 +789,28 @@ Partial Public Class Form1
         If cbxCOMM1.Checked Then
 
             NumberOfPortsSelected = NumberOfPortsSelected + 1
-            PortNumberSelected = cbxNumber1
+            PortNumberSelected = PortNumber1
 
         End If
 
         If cbxCOMM2.Checked Then
 
             NumberOfPortsSelected = NumberOfPortsSelected + 1
-            PortNumberSelected = cbxNumber2
+            PortNumberSelected = PortNumber2
 
         End If
 
         If cbxCOMM3.Checked Then
 
             NumberOfPortsSelected = NumberOfPortsSelected + 1
-            PortNumberSelected = cbxNumber3
+            PortNumberSelected = PortNumber3
 
         End If
 
         If cbxCOMM4.Checked Then
 
             NumberOfPortsSelected = NumberOfPortsSelected + 1
-            PortNumberSelected = cbxNumber4
+            PortNumberSelected = PortNumber4
 
         End If
 
@@ -856,28 +856,28 @@ Partial Public Class Form1
             If cbxCOMM1.Checked Then
 
                 NumberOfPortsSelected = NumberOfPortsSelected + 1
-                PortNumberSelected = cbxNumber1
+                PortNumberSelected = PortNumber1
 
             End If
 
             If cbxCOMM2.Checked Then
 
                 NumberOfPortsSelected = NumberOfPortsSelected + 1
-                PortNumberSelected = cbxNumber2
+                PortNumberSelected = PortNumber2
 
             End If
 
             If cbxCOMM3.Checked Then
 
                 NumberOfPortsSelected = NumberOfPortsSelected + 1
-                PortNumberSelected = cbxNumber3
+                PortNumberSelected = PortNumber3
 
             End If
 
             If cbxCOMM4.Checked Then
 
                 NumberOfPortsSelected = NumberOfPortsSelected + 1
-                PortNumberSelected = cbxNumber4
+                PortNumberSelected = PortNumber4
 
             End If
 

@@ -16,7 +16,7 @@ Partial Class Form1
     Friend WithEvents tbxCaptureFileName As System.Windows.Forms.TextBox
     Friend WithEvents btnMelvavikCaptureFile As System.Windows.Forms.Button
     Friend WithEvents tmrProcessCaptureData As System.Windows.Forms.Timer
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents btnRefreshCaptureGraph As System.Windows.Forms.Button
     Friend WithEvents btnNext As System.Windows.Forms.Button
     Friend WithEvents cbxCOMM4 As System.Windows.Forms.CheckBox
     Friend WithEvents cbxCOMM3 As System.Windows.Forms.CheckBox

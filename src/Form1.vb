@@ -9,7 +9,7 @@ Partial Public Class Form1
     ''' it to Nothing leaves those handlers unwired.
     ''' </summary>
     Friend WithEvents pnlCaptureGraph As System.Windows.Forms.Panel
-    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents ProgressBarUpdate As System.Windows.Forms.ProgressBar
     Friend WithEvents tmrReadTimeout As System.Windows.Forms.Timer
     Friend WithEvents lblCompletionStatus As System.Windows.Forms.Label
     Friend WithEvents btnLoadMelvavik As System.Windows.Forms.Button
@@ -136,12 +136,12 @@ Partial Public Class Form1
     Private MaxArray As Integer
     Private SubtractArray As Integer
     ''' <summary>
-    ''' Despite the cbx prefix, these four are Integers, not CheckBox controls.
+    ''' The COM port numbers shown in cbxCOMM1 to cbxCOMM4; 0 where a box is unused.
     ''' </summary>
-    Private cbxNumber1 As Integer
-    Private cbxNumber2 As Integer
-    Private cbxNumber3 As Integer
-    Private cbxNumber4 As Integer
+    Private PortNumber1 As Integer
+    Private PortNumber2 As Integer
+    Private PortNumber3 As Integer
+    Private PortNumber4 As Integer
 #End Region
 
 End Class

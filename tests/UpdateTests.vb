@@ -75,7 +75,7 @@ Public Class UpdateTests
                     End Using
                     Assert.Equal("Device Update Successful", form.lblCompletionStatus.Text)
                     Assert.True(form.lblCompletionStatus.Visible)
-                    Assert.Equal(100, form.ProgressBar1.Value)
+                    Assert.Equal(100, form.ProgressBarUpdate.Value)
                 End Sub)
         End Using
         Assert.Equal(New Byte() {&H0, &H4, &HA1, &HB2, &HC3, &HD4, &H1, &H0}.Concat(Enumerable.Repeat(CByte(&H5A), 256)).Concat(New Byte() {&H0, &H3, &HA, &HB, &HC}).ToArray(), File.ReadAllBytes(received))
