@@ -143,32 +143,32 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub cbxCOMM1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxCOMM1.CheckedChanged
 
-        Dim temp As Object = 0
+        Dim NumberOfPortsSelected As Object = 0
 
         lblCompletionStatus.Visible = False
         lblCompletionStatus.Text = "Device Update Successful"
         ProgressBarUpdate.Visible = False
 
         If cbxCOMM1.Checked = True Then
-            temp = temp + 1
+            NumberOfPortsSelected = NumberOfPortsSelected + 1
         End If
 
         If cbxCOMM2.Checked = True Then
-            temp = temp + 1
+            NumberOfPortsSelected = NumberOfPortsSelected + 1
         End If
 
         If cbxCOMM3.Checked = True Then
-            temp = temp + 1
+            NumberOfPortsSelected = NumberOfPortsSelected + 1
         End If
 
         If cbxCOMM4.Checked = True Then
-            temp = temp + 1
+            NumberOfPortsSelected = NumberOfPortsSelected + 1
         End If
 
         ' Only one port may stay selected. Clearing the boxes below raises each box's
         ' CheckedChanged again. By then at most one other box is still checked, so these nested
         ' calls find a count of one or zero and show no second message.
-        If (temp > 1) Then
+        If (NumberOfPortsSelected > 1) Then
             MessageBox.Show("Only one COM Port can be selected")
             cbxCOMM1.Checked = False
             cbxCOMM2.Checked = False
@@ -180,29 +180,29 @@ Partial Public Class Form1
 
     Private Sub cbxCOMM2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxCOMM2.CheckedChanged
 
-        Dim temp As Object = 0
+        Dim NumberOfPortsSelected As Object = 0
 
         lblCompletionStatus.Visible = False
         lblCompletionStatus.Text = "Device Update Successful"
         ProgressBarUpdate.Visible = False
 
         If cbxCOMM1.Checked = True Then
-            temp = temp + 1
+            NumberOfPortsSelected = NumberOfPortsSelected + 1
         End If
 
         If cbxCOMM2.Checked = True Then
-            temp = temp + 1
+            NumberOfPortsSelected = NumberOfPortsSelected + 1
         End If
 
         If cbxCOMM3.Checked = True Then
-            temp = temp + 1
+            NumberOfPortsSelected = NumberOfPortsSelected + 1
         End If
 
         If cbxCOMM4.Checked = True Then
-            temp = temp + 1
+            NumberOfPortsSelected = NumberOfPortsSelected + 1
         End If
 
-        If (temp > 1) Then
+        If (NumberOfPortsSelected > 1) Then
             MessageBox.Show("Only one COM Port can be selected")
             cbxCOMM1.Checked = False
             cbxCOMM2.Checked = False
@@ -214,29 +214,29 @@ Partial Public Class Form1
 
     Private Sub cbxCOMM3_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxCOMM3.CheckedChanged
 
-        Dim temp As Object = 0
+        Dim NumberOfPortsSelected As Object = 0
 
         lblCompletionStatus.Visible = False
         lblCompletionStatus.Text = "Device Update Successful"
         ProgressBarUpdate.Visible = False
 
         If cbxCOMM1.Checked = True Then
-            temp = temp + 1
+            NumberOfPortsSelected = NumberOfPortsSelected + 1
         End If
 
         If cbxCOMM2.Checked = True Then
-            temp = temp + 1
+            NumberOfPortsSelected = NumberOfPortsSelected + 1
         End If
 
         If cbxCOMM3.Checked = True Then
-            temp = temp + 1
+            NumberOfPortsSelected = NumberOfPortsSelected + 1
         End If
 
         If cbxCOMM4.Checked = True Then
-            temp = temp + 1
+            NumberOfPortsSelected = NumberOfPortsSelected + 1
         End If
 
-        If (temp > 1) Then
+        If (NumberOfPortsSelected > 1) Then
             MessageBox.Show("Only one COM Port can be selected")
             cbxCOMM1.Checked = False
             cbxCOMM2.Checked = False
@@ -248,29 +248,29 @@ Partial Public Class Form1
 
     Private Sub cbxCOMM4_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxCOMM4.CheckedChanged
 
-        Dim temp As Object = 0
+        Dim NumberOfPortsSelected As Object = 0
 
         lblCompletionStatus.Visible = False
         lblCompletionStatus.Text = "Device Update Successful"
         ProgressBarUpdate.Visible = False
 
         If cbxCOMM1.Checked = True Then
-            temp = temp + 1
+            NumberOfPortsSelected = NumberOfPortsSelected + 1
         End If
 
         If cbxCOMM2.Checked = True Then
-            temp = temp + 1
+            NumberOfPortsSelected = NumberOfPortsSelected + 1
         End If
 
         If cbxCOMM3.Checked = True Then
-            temp = temp + 1
+            NumberOfPortsSelected = NumberOfPortsSelected + 1
         End If
 
         If cbxCOMM4.Checked = True Then
-            temp = temp + 1
+            NumberOfPortsSelected = NumberOfPortsSelected + 1
         End If
 
-        If (temp > 1) Then
+        If (NumberOfPortsSelected > 1) Then
             MessageBox.Show("Only one COM Port can be selected")
             cbxCOMM1.Checked = False
             cbxCOMM2.Checked = False
@@ -327,102 +327,102 @@ Partial Public Class Form1
     End Sub
 
     Private Sub tbxAnalyzeBaseAmps_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbxAnalyzeBaseAmps.Click
-        Dim objectOrig As New ColorDialog()
-        objectOrig.Color = tbxAnalyzeBaseAmps.BackColor
+        Dim ColorDialogObject As New ColorDialog()
+        ColorDialogObject.Color = tbxAnalyzeBaseAmps.BackColor
         ' The dialog result is ignored. On Cancel, Color keeps the value preset from BackColor
         ' above, so the old colour stays.
-        objectOrig.ShowDialog()
+        ColorDialogObject.ShowDialog()
         ' The text box's BackColor is where this series colour is kept; the graph is redrawn after
         ' the change.
-        tbxAnalyzeBaseAmps.BackColor = objectOrig.Color
+        tbxAnalyzeBaseAmps.BackColor = ColorDialogObject.Color
         Refresh_Analyze_Graph()
     End Sub
 
     Private Sub tbxAnalyzeBaseInput_Watts_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbxAnalyzeBaseInput_Watts.Click
-        Dim objectOrig As New ColorDialog()
-        objectOrig.Color = tbxAnalyzeBaseInput_Watts.BackColor
-        objectOrig.ShowDialog()
-        tbxAnalyzeBaseInput_Watts.BackColor = objectOrig.Color
+        Dim ColorDialogObject As New ColorDialog()
+        ColorDialogObject.Color = tbxAnalyzeBaseInput_Watts.BackColor
+        ColorDialogObject.ShowDialog()
+        tbxAnalyzeBaseInput_Watts.BackColor = ColorDialogObject.Color
         Refresh_Analyze_Graph()
     End Sub
 
     Private Sub tbxAnalyzeBasemAh_HP_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbxAnalyzeBasemAh_HP.Click
-        Dim objectOrig As New ColorDialog()
-        objectOrig.Color = tbxAnalyzeBasemAh_HP.BackColor
-        objectOrig.ShowDialog()
-        tbxAnalyzeBasemAh_HP.BackColor = objectOrig.Color
+        Dim ColorDialogObject As New ColorDialog()
+        ColorDialogObject.Color = tbxAnalyzeBasemAh_HP.BackColor
+        ColorDialogObject.ShowDialog()
+        tbxAnalyzeBasemAh_HP.BackColor = ColorDialogObject.Color
         Refresh_Analyze_Graph()
     End Sub
 
     Private Sub tbxAnalyzeBaseMisc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbxAnalyzeBaseMisc.Click
-        Dim objectOrig As New ColorDialog()
-        objectOrig.Color = tbxAnalyzeBaseMisc.BackColor
-        objectOrig.ShowDialog()
-        tbxAnalyzeBaseMisc.BackColor = objectOrig.Color
+        Dim ColorDialogObject As New ColorDialog()
+        ColorDialogObject.Color = tbxAnalyzeBaseMisc.BackColor
+        ColorDialogObject.ShowDialog()
+        tbxAnalyzeBaseMisc.BackColor = ColorDialogObject.Color
         Refresh_Analyze_Graph()
     End Sub
 
     Private Sub tbxAnalyzeBaseTemp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbxAnalyzeBaseTemp.Click
-        Dim objectOrig As New ColorDialog()
-        objectOrig.Color = tbxAnalyzeBaseTemp.BackColor
-        objectOrig.ShowDialog()
-        tbxAnalyzeBaseTemp.BackColor = objectOrig.Color
+        Dim ColorDialogObject As New ColorDialog()
+        ColorDialogObject.Color = tbxAnalyzeBaseTemp.BackColor
+        ColorDialogObject.ShowDialog()
+        tbxAnalyzeBaseTemp.BackColor = ColorDialogObject.Color
         Refresh_Analyze_Graph()
     End Sub
 
     Private Sub tbxAnalyzeBaseVolts_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbxAnalyzeBaseVolts.Click
-        Dim objectOrig As New ColorDialog()
-        objectOrig.Color = tbxAnalyzeBaseVolts.BackColor
-        objectOrig.ShowDialog()
-        tbxAnalyzeBaseVolts.BackColor = objectOrig.Color
+        Dim ColorDialogObject As New ColorDialog()
+        ColorDialogObject.Color = tbxAnalyzeBaseVolts.BackColor
+        ColorDialogObject.ShowDialog()
+        tbxAnalyzeBaseVolts.BackColor = ColorDialogObject.Color
         Refresh_Analyze_Graph()
     End Sub
 
     Private Sub tbxAnalyzeCompareAmps_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbxAnalyzeCompareAmps.Click
-        Dim objectOrig As New ColorDialog()
-        objectOrig.Color = tbxAnalyzeCompareAmps.BackColor
-        objectOrig.ShowDialog()
-        tbxAnalyzeCompareAmps.BackColor = objectOrig.Color
+        Dim ColorDialogObject As New ColorDialog()
+        ColorDialogObject.Color = tbxAnalyzeCompareAmps.BackColor
+        ColorDialogObject.ShowDialog()
+        tbxAnalyzeCompareAmps.BackColor = ColorDialogObject.Color
         Refresh_Analyze_Graph()
     End Sub
 
     Private Sub tbxAnalyzeCompareInput_Watts_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbxAnalyzeCompareInput_Watts.Click
-        Dim objectOrig As New ColorDialog()
-        objectOrig.Color = tbxAnalyzeCompareInput_Watts.BackColor
-        objectOrig.ShowDialog()
-        tbxAnalyzeCompareInput_Watts.BackColor = objectOrig.Color
+        Dim ColorDialogObject As New ColorDialog()
+        ColorDialogObject.Color = tbxAnalyzeCompareInput_Watts.BackColor
+        ColorDialogObject.ShowDialog()
+        tbxAnalyzeCompareInput_Watts.BackColor = ColorDialogObject.Color
         Refresh_Analyze_Graph()
     End Sub
 
     Private Sub tbxAnalyzeComparemAh_HP_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbxAnalyzeComparemAh_HP.Click
-        Dim objectOrig As New ColorDialog()
-        objectOrig.Color = tbxAnalyzeComparemAh_HP.BackColor
-        objectOrig.ShowDialog()
-        tbxAnalyzeComparemAh_HP.BackColor = objectOrig.Color
+        Dim ColorDialogObject As New ColorDialog()
+        ColorDialogObject.Color = tbxAnalyzeComparemAh_HP.BackColor
+        ColorDialogObject.ShowDialog()
+        tbxAnalyzeComparemAh_HP.BackColor = ColorDialogObject.Color
         Refresh_Analyze_Graph()
     End Sub
 
     Private Sub tbxAnalyzeCompareMisc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbxAnalyzeCompareMisc.Click
-        Dim objectOrig As New ColorDialog()
-        objectOrig.Color = tbxAnalyzeCompareMisc.BackColor
-        objectOrig.ShowDialog()
-        tbxAnalyzeCompareMisc.BackColor = objectOrig.Color
+        Dim ColorDialogObject As New ColorDialog()
+        ColorDialogObject.Color = tbxAnalyzeCompareMisc.BackColor
+        ColorDialogObject.ShowDialog()
+        tbxAnalyzeCompareMisc.BackColor = ColorDialogObject.Color
         Refresh_Analyze_Graph()
     End Sub
 
     Private Sub tbxAnalyzeCompareTemp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbxAnalyzeCompareTemp.Click
-        Dim objectOrig As New ColorDialog()
-        objectOrig.Color = tbxAnalyzeCompareTemp.BackColor
-        objectOrig.ShowDialog()
-        tbxAnalyzeCompareTemp.BackColor = objectOrig.Color
+        Dim ColorDialogObject As New ColorDialog()
+        ColorDialogObject.Color = tbxAnalyzeCompareTemp.BackColor
+        ColorDialogObject.ShowDialog()
+        tbxAnalyzeCompareTemp.BackColor = ColorDialogObject.Color
         Refresh_Analyze_Graph()
     End Sub
 
     Private Sub tbxAnalyzeCompareVolts_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbxAnalyzeCompareVolts.Click
-        Dim objectOrig As New ColorDialog()
-        objectOrig.Color = tbxAnalyzeCompareVolts.BackColor
-        objectOrig.ShowDialog()
-        tbxAnalyzeCompareVolts.BackColor = objectOrig.Color
+        Dim ColorDialogObject As New ColorDialog()
+        ColorDialogObject.Color = tbxAnalyzeCompareVolts.BackColor
+        ColorDialogObject.ShowDialog()
+        tbxAnalyzeCompareVolts.BackColor = ColorDialogObject.Color
         Refresh_Analyze_Graph()
     End Sub
 

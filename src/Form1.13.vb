@@ -25,25 +25,25 @@ Partial Public Class Form1
         tmpXAxesAnalyzeCompareMax = 1
         ' The name is cleared before the dialog, so a cancelled dialog leaves it empty.
         tbxAnalyzeCompareFileName.Text = ""
-        Dim FileOpen As System.IO.StreamReader
-        Dim filter As Integer = 1
+        Dim objReaderCompare As System.IO.StreamReader
+        Dim AxisIndex As Integer = 1
         ' This resets axis maxima 1 to 6 to their own index, giving each axis a small floor before
         ' the scan; index 0 is untouched. It assumes the array already holds indexes 0 to 6.
         Do
-            YAxesAnalyzeCompareMax(filter) = filter
-            filter = filter + 1
-        Loop Until filter = 7
-        Dim AnalyzeFilename As New OpenFileDialog
-        AnalyzeFilename.Filter = "MELVAVIK Data Capture (*.xdc)|*.xdc|All files (*.*)|*.*"
-        AnalyzeFilename.CheckFileExists = True
-        AnalyzeFilename.Multiselect = False
-        If AnalyzeFilename.ShowDialog = DialogResult.OK Then
-            tbxAnalyzeCompareFileName.Text = AnalyzeFilename.FileName
-            FileOpen = System.IO.File.OpenText(tbxAnalyzeCompareFileName.Text)
-            Using FileOpen
+            YAxesAnalyzeCompareMax(AxisIndex) = AxisIndex
+            AxisIndex = AxisIndex + 1
+        Loop Until AxisIndex = 7
+        Dim AnalyzeFileDialog As New OpenFileDialog
+        AnalyzeFileDialog.Filter = "MELVAVIK Data Capture (*.xdc)|*.xdc|All files (*.*)|*.*"
+        AnalyzeFileDialog.CheckFileExists = True
+        AnalyzeFileDialog.Multiselect = False
+        If AnalyzeFileDialog.ShowDialog = DialogResult.OK Then
+            tbxAnalyzeCompareFileName.Text = AnalyzeFileDialog.FileName
+            objReaderCompare = System.IO.File.OpenText(tbxAnalyzeCompareFileName.Text)
+            Using objReaderCompare
             Dim RawData() As Object
-            Do While FileOpen.Peek() >= 0
-                RawAnalyzeData = FileOpen.ReadLine()
+            Do While objReaderCompare.Peek() >= 0
+                RawAnalyzeData = objReaderCompare.ReadLine()
                 RawData = RawAnalyzeData.Split(","c)
                 PointIndexToArrayCompare = PointIndexToArrayCompare + 1
                 ' Indexes start at 1, so slot 0 is never filled. Each row grows the array to index

@@ -14,11 +14,11 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub pnlAnalyzeGraph_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlAnalyzeGraph.MouseDown
         Dim ThisMidPoint As Point
-        Dim PointLocationArray As Double
+        Dim PointLocationRatio As Double
         Dim PointLocationInSeconds, PointInSecondsBase, PointInSecondsCompare As Double
         Dim PointLocationArrayBase, PointLocationArrayCompare As Double
         Dim ContinueLooking As Boolean
-        Dim CurrentPositionMax, CurrentPositionMin, CurrentPositionSec As Double
+        Dim CurrentPositionHour, CurrentPositionMin, CurrentPositionSec As Double
         Dim NumbPoints As Double
         Dim ErrorCheck, ErrorCheck2 As Exception
         TextBox1.Text = ""
@@ -32,24 +32,24 @@ Partial Public Class Form1
             ' time axis therefore resolves to 00:00:00.
             Case MouseButtons.Left
                 'should look for values
-                For CurrentPositionMax = 0 To 10 Step 1
+                For CurrentPositionHour = 0 To 10 Step 1
                     For CurrentPositionMin = 0 To 59 Step 1
                         For CurrentPositionSec = 0 To 59 Step 1
                             'when press left button find time shown and then pull data
 
                             NumbPoints = NumbPoints + 1
 
-                            PointLocationInSeconds = CurrentPositionMax * 60 * 60 + CurrentPositionMin * 60 + CurrentPositionSec
+                            PointLocationInSeconds = CurrentPositionHour * 60 * 60 + CurrentPositionMin * 60 + CurrentPositionSec
                             ' Fraction of the axis width for this second. Example: XAxesAnalyzeMax
                             ' = 10 and offsets 50 and 650 give 600 px for 600 s, so second 300
                             ' maps to 0.5 and X = 350.
-                            PointLocationArray = PointLocationInSeconds / (XAxesAnalyzeMax * 60)
+                            PointLocationRatio = PointLocationInSeconds / (XAxesAnalyzeMax * 60)
                             ' Times past the axis maximum all map to the right edge, so a click
                             ' beyond the plot stops at the first such second.
-                            If PointLocationArray > 1 Then PointLocationArray = 1
-                            ThisMidPoint.X = (AnalyzeGraphOffset(14) - AnalyzeGraphOffset(13)) * PointLocationArray + AnalyzeGraphOffset(13)
+                            If PointLocationRatio > 1 Then PointLocationRatio = 1
+                            ThisMidPoint.X = (AnalyzeGraphOffset(14) - AnalyzeGraphOffset(13)) * PointLocationRatio + AnalyzeGraphOffset(13)
 
-                            ' The first crossing ends all three loops, leaving CurrentPositionMax,
+                            ' The first crossing ends all three loops, leaving CurrentPositionHour,
                             ' Min and Sec holding the matched time.
                             If ThisMidPoint.X >= e.X Then
                                 ContinueLooking = True
@@ -131,7 +131,7 @@ Partial Public Class Form1
                 ' lblMouseTitle was set to "" above, so this builds the title from empty as
                 ' hh:mm:ss.
                 With lblMouseTitle
-                    .Text = lblMouseTitle.Text & "Time: " & Format(CurrentPositionMax, "00") & ":" & Format(CurrentPositionMin, "00") & ":" & Format(CurrentPositionSec, "00") & vbNewLine
+                    .Text = lblMouseTitle.Text & "Time: " & Format(CurrentPositionHour, "00") & ":" & Format(CurrentPositionMin, "00") & ":" & Format(CurrentPositionSec, "00") & vbNewLine
                 End With
 
 

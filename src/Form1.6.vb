@@ -22,17 +22,17 @@ Partial Public Class Form1
         Dim fntFont As System.Drawing.Font = New System.Drawing.Font("Arial", 8)
         Dim fntFont_Bold As System.Drawing.Font = New System.Drawing.Font("Arial", 8, Drawing.FontStyle.Bold)
         Dim fntBrush As System.Drawing.SolidBrush = New System.Drawing.SolidBrush(Color.Black)
-        Dim YAxis As Integer
-        Dim Str1 As String = "Graph Title"
+        Dim TickY As Integer
+        Dim LabelText As String = "Graph Title"
         Dim i As Integer = 0
         Dim PercentOfRange As Double
-        Dim Number1 As Double
-        Dim PercentOfRangeForTemp As Double
-        Dim Number1ForTemp As Double
+        Dim TickMinutes As Double
+        Dim PercentOfTimeRange As Double
+        Dim TickPosition As Double
         Dim LineIndicator As Integer
         Dim YAxesLabel As String
-        Dim DataForY_Axes As String
-        Dim ScaleCompare As Integer
+        Dim TimeText As String
+        Dim TickX As Integer
 
 
         '============================================================================
@@ -297,27 +297,27 @@ Partial Public Class Form1
 
             ' The axis runs from the top margin to 10 px below the time axis.
             Passed_Graphics_Object.DrawLine(penAnalyze, AnalyzeGraphOffset(i), AnalyzeGraphOffset(0), AnalyzeGraphOffset(i), Passed_Graphics_Object.VisibleClipBounds.Height - AnalyzeGraphOffset(0) + 10)
-            Str1 = YAxesAnalyzeLabelACTUAL(i)
-            Passed_Graphics_Object.DrawString(Str1, fntFont_Bold, fntBrush, AnalyzeGraphOffset(i) - 20, -5 + LineIndicator * 9)
+            LabelText = YAxesAnalyzeLabelACTUAL(i)
+            Passed_Graphics_Object.DrawString(LabelText, fntFont_Bold, fntBrush, AnalyzeGraphOffset(i) - 20, -5 + LineIndicator * 9)
 
             For j As Integer = 1 To 10
                 PercentOfRange = j / 10
                 ' Scales above 100 show whole numbers, smaller ones one decimal. j starts at 1, so
                 ' the zero tick is never labelled.
                 If YAxesAnalyzeMaxACTUAL(i) > 100 Then
-                    Str1 = Format(YAxesAnalyzeMaxACTUAL(i) * PercentOfRange, "###")
+                    LabelText = Format(YAxesAnalyzeMaxACTUAL(i) * PercentOfRange, "###")
                 Else
-                    Str1 = Format(YAxesAnalyzeMaxACTUAL(i) * PercentOfRange, "#0.#")
+                    LabelText = Format(YAxesAnalyzeMaxACTUAL(i) * PercentOfRange, "#0.#")
                 End If
 
 
                 ' p = 1 maps to the top margin and p = 0 to Height minus the margin. With Height
                 ' 500 and a margin of 20, p = 0.3 gives 460 * 0.7 + 20 = 342.
-                Number1ForTemp = (Passed_Graphics_Object.VisibleClipBounds.Height - (AnalyzeGraphOffset(0) * 2)) * (1 - PercentOfRange) + AnalyzeGraphOffset(0)
+                TickPosition = (Passed_Graphics_Object.VisibleClipBounds.Height - (AnalyzeGraphOffset(0) * 2)) * (1 - PercentOfRange) + AnalyzeGraphOffset(0)
                 ' Assigning the Double to an Integer rounds to the nearest pixel.
-                YAxis = Number1ForTemp
-                Passed_Graphics_Object.DrawLine(penAnalyze, AnalyzeGraphOffset(i) - 5, YAxis, AnalyzeGraphOffset(i) + 5, YAxis)
-                Passed_Graphics_Object.DrawString(Str1, fntFont, fntBrush, AnalyzeGraphOffset(i) - 23, YAxis)
+                TickY = TickPosition
+                Passed_Graphics_Object.DrawLine(penAnalyze, AnalyzeGraphOffset(i) - 5, TickY, AnalyzeGraphOffset(i) + 5, TickY)
+                Passed_Graphics_Object.DrawString(LabelText, fntFont, fntBrush, AnalyzeGraphOffset(i) - 23, TickY)
             Next j
 
             ' Reset to black so the time axis and its ticks do not take the colour of the last y
@@ -334,19 +334,19 @@ Partial Public Class Form1
                 For j As Integer = 1 To 10
                     ' Runs from 0.9 down to 0, so ticks go from near the right end to the left
                     ' end, and the right end itself gets no tick.
-                    PercentOfRangeForTemp = 1 - j / 10
-                    Number1 = XAxesAnalyzeMax * PercentOfRangeForTemp
+                    PercentOfTimeRange = 1 - j / 10
+                    TickMinutes = XAxesAnalyzeMax * PercentOfTimeRange
                     ' The value is in minutes and is shown as hh:mm:ss: hours = Int(N / 60),
                     ' minutes = fractional part of N / 60 times 60, seconds = fractional part of N
                     ' times 60. N = 125.5 gives 02:05:30.
-                    DataForY_Axes = Format(Int(Number1 / 60), "00") & ":" & Format(Int((Number1 / 60 - Int(Number1 / 60)) * 60), "00") & ":" & Format(Int((Number1 - Int(Number1)) * 60), "00")
+                    TimeText = Format(Int(TickMinutes / 60), "00") & ":" & Format(Int((TickMinutes / 60 - Int(TickMinutes / 60)) * 60), "00") & ":" & Format(Int((TickMinutes - Int(TickMinutes)) * 60), "00")
 
 
                     ' Tick x position = start + (end - start) * fraction along the time axis.
-                    Number1ForTemp = (AnalyzeGraphOffset(14) - AnalyzeGraphOffset(13)) * PercentOfRangeForTemp + AnalyzeGraphOffset(13)
-                    ScaleCompare = Number1ForTemp
-                    Passed_Graphics_Object.DrawLine(penAnalyze, ScaleCompare, Passed_Graphics_Object.VisibleClipBounds.Height - AnalyzeGraphOffset(0) - 5, ScaleCompare, Passed_Graphics_Object.VisibleClipBounds.Height - AnalyzeGraphOffset(0) + 5)
-                    Passed_Graphics_Object.DrawString(DataForY_Axes, fntFont, fntBrush, ScaleCompare, Passed_Graphics_Object.VisibleClipBounds.Height - AnalyzeGraphOffset(0))
+                    TickPosition = (AnalyzeGraphOffset(14) - AnalyzeGraphOffset(13)) * PercentOfTimeRange + AnalyzeGraphOffset(13)
+                    TickX = TickPosition
+                    Passed_Graphics_Object.DrawLine(penAnalyze, TickX, Passed_Graphics_Object.VisibleClipBounds.Height - AnalyzeGraphOffset(0) - 5, TickX, Passed_Graphics_Object.VisibleClipBounds.Height - AnalyzeGraphOffset(0) + 5)
+                    Passed_Graphics_Object.DrawString(TimeText, fntFont, fntBrush, TickX, Passed_Graphics_Object.VisibleClipBounds.Height - AnalyzeGraphOffset(0))
 
                 Next
             End If

@@ -118,10 +118,10 @@ Partial Public Class Form1
         Dim XtremaFileStream As System.IO.StreamReader
         Dim PortNumberSelected As Object
         Dim NumberOfPortsSelected As Object
-        Dim Blocks As Integer
+        Dim BytesDecoded As Integer
         Dim i As Integer
         Dim TotalLength As Integer
-        Dim ReturnedValue As Integer
+        Dim BlockLength As Integer
         Dim TransmitBlock() As Byte
         Dim FileReadByte() As Byte
         Dim TotalBytesRead As Long
@@ -238,7 +238,7 @@ Partial Public Class Form1
         ProgressBarUpdate.Visible = True
 
         TotalLength = Len(FileReadBuffer)
-        Blocks = 0
+        BytesDecoded = 0
 
         Try
 
@@ -258,9 +258,9 @@ Partial Public Class Form1
 
                 MyNewByte = MyLongString
 
-                Blocks = Blocks + 1
+                BytesDecoded = BytesDecoded + 1
 
-                FileReadByte(Blocks) = MyNewByte
+                FileReadByte(BytesDecoded) = MyNewByte
 
             Next TotalBytesRead
 
@@ -268,7 +268,7 @@ Partial Public Class Form1
 
             lblCompletionStatus.Text = ""
             ProgressBarUpdate.Visible = False
-            Blocks = 0
+            BytesDecoded = 0
 
             MessageBox.Show("  The File is not Formatted Correctly for the Device    ")
 
@@ -286,34 +286,34 @@ Partial Public Class Form1
             m_CommPort.Open(PortNumberSelected, 115200, 8, Rs232.DataParity.Parity_None, Rs232.DataStopBit.StopBit_1, 4096)
 
 
-            For TotalBytesRead = 1 To Blocks
+            For TotalBytesRead = 1 To BytesDecoded
 
                 ' Block length comes from the byte at the current position, the high byte, and the
                 ' byte after it, the low byte, plus 2 so those two header bytes go out with the
                 ' block. Example: bytes 01 and 40 give 320, so 322 bytes are sent. The block must
                 ' fit the 4001-byte buffer below.
-                ReturnedValue = ((CInt(FileReadByte(TotalBytesRead)) << 8) Or FileReadByte(TotalBytesRead + 1)) + 2
+                BlockLength = ((CInt(FileReadByte(TotalBytesRead)) << 8) Or FileReadByte(TotalBytesRead + 1)) + 2
 
                 'REset
                 ReDim TransmitBlock(4000)
 
-                For i = 0 To ReturnedValue - 1
+                For i = 0 To BlockLength - 1
                     TransmitBlock(i) = FileReadByte(TotalBytesRead + i)
 
                 Next i
 
-                ' Write sends the whole array, so it is trimmed to exactly ReturnedValue bytes.
-                ReDim Preserve TransmitBlock(ReturnedValue - 1)
+                ' Write sends the whole array, so it is trimmed to exactly BlockLength bytes.
+                ReDim Preserve TransmitBlock(BlockLength - 1)
                 ' Moves to the last byte of this block; the For step adds 1, so the next pass
                 ' starts on the next block's header. Example: a 66-byte block starting at 1 leaves
                 ' 66 here, and the next block starts at 67.
-                TotalBytesRead = TotalBytesRead + (ReturnedValue - 1)
+                TotalBytesRead = TotalBytesRead + (BlockLength - 1)
 
                 'ONLY AT THE END DOES THE PROGRESS BAR reach 100%
 
-                ProgressPercentage = (TotalBytesRead / Blocks) * 100
+                ProgressPercentage = (TotalBytesRead / BytesDecoded) * 100
                 ' Example: 67 of 134 bytes gives 50; the clamp keeps the value within 0 to 100
-                ' when the last block runs past Blocks.
+                ' when the last block runs past BytesDecoded.
                 If ProgressPercentage > 100 Then
                     ProgressPercentage = 100
                 End If
@@ -356,7 +356,7 @@ Partial Public Class Form1
 
                         ' Steps back to just before this block's start, so the For step lands on
                         ' the same header and the block is sent again.
-                        TotalBytesRead = TotalBytesRead - ReturnedValue
+                        TotalBytesRead = TotalBytesRead - BlockLength
 
                         BurnErrorCount = BurnErrorCount + 1
 
@@ -373,7 +373,7 @@ Partial Public Class Form1
                     ' is then still empty.
                     Case Else
 
-                        TotalBytesRead = TotalBytesRead - ReturnedValue
+                        TotalBytesRead = TotalBytesRead - BlockLength
                         BurnErrorCount = BurnErrorCount + 1
 
                         If BurnErrorCount > 2 Then
