@@ -174,11 +174,7 @@ Partial Public Class Form1
             ' XtremaFileStream stays Nothing when OpenText throws, so only an opened file is
             ' closed.
             If Not XtremaFileStream Is Nothing Then
-                ' The appropriate close method or even Dispose could go
-
                 XtremaFileStream.Close()
-
-                ' here.
             End If
         End Try
 
